@@ -50,9 +50,24 @@ namespace RegisterControl
         private IConnectionPoint m_ConnectionPoint = null;
 
         // IDisposable Members
+        ~__RegControl_EventProvider()
+        {
+            Cleanup();
+        }
+
+        private void Cleanup()
+        {
+            if (m_ConnectionPoint == null)
+                return;
+            foreach (__RegControl_SinkHelper sink in m_aEventSinkHelpers)
+                m_ConnectionPoint.Unadvise(sink.m_dwCookie);
+            Marshal.ReleaseComObject(m_ConnectionPoint);
+            m_ConnectionPoint = null;
+        }
+
         public void Dispose()
         {
-            Finalize();
+            Cleanup();
             // Cleanup has already run, so the finalizer is not queued a second time.
             GC.SuppressFinalize(this);
         }
