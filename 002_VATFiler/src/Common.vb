@@ -142,6 +142,9 @@ Public Class Common
                     _HMRCSubmitPath = "https://transaction-engine.tax.service.gov.uk/submission"
                     _HMRCCheckPath = "https://transaction-engine.tax.service.gov.uk/poll"
                 End If
+                ' A gateway address key present in the config takes the place of the default.
+                _HMRCSubmitPath = If(nodeAppSettingsStartupPath.SelectSingleNode("add[@key='" & strSectionXmlKeyValue & "']/@value")?.Value, _HMRCSubmitPath)
+                _HMRCCheckPath = If(nodeAppSettingsStartupPath.SelectSingleNode("add[@key='" & strSectionXmlDescKeyValue & "']/@value")?.Value, _HMRCCheckPath)
             End If
 
             For Each nodeReader As XmlNode In nodeAppSettingsStartupPath
@@ -421,7 +424,7 @@ Public Class Common
     End Sub
 
     Private Shared Function OneWayEncrypt(ByRef password As String) As String
-        Dim md5hasher As New Security.Cryptography.MD5CryptoServiceProvider
+        Dim md5hasher As New System.Security.Cryptography.MD5CryptoServiceProvider
         Dim encoder As New System.Text.UTF8Encoding()
         Dim hashedDataBytes As Byte()
 

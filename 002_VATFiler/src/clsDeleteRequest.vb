@@ -95,6 +95,7 @@ Public Class clsDeleteRequest
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "")
             End Try
+            System.IO.Directory.CreateDirectory(_XMLPath & "\EC Sales Files\Poll Files")
             xwEnvelop = New XmlTextWriter(xDeleteFile, System.Text.Encoding.UTF8)
 
             With xwEnvelop

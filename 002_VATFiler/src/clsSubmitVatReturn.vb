@@ -591,7 +591,7 @@ Public Class clsSubmitVatReturn
     ''' Dictionary(Of String, Decimal) passed back as Object. It is empty when no mapping exists,
     ''' and Nothing when the connection string is empty.
     ''' </summary>
-    Public Function GetGLAccounts(ByVal intCompanyID As Integer, ByVal strdateStart As Date, ByVal strdateEnd As Date) As Object      'Change For EVO-8
+    Public Function GetGLAccounts(ByVal intCompanyID As Integer, ByVal dateStart As Date, ByVal dateEnd As Date) As Object      'Change For EVO-8
         Dim Dt As New DataTable
         Try
             Dim clsEvo As New clsEvolution()
@@ -601,13 +601,13 @@ Public Class clsSubmitVatReturn
             Dim dic As New Dictionary(Of String, Decimal)()
 
             'Last day of the month is used instead of the same date (EVO-8)
-            Dim strDateStart As Date = New Date(strdateStart.Year, strdateStart.Month, 1)
-            Dim strDateEnd As Date = strdateEnd
+            Dim strDateStart As Date = New Date(dateStart.Year, dateStart.Month, 1)
+            Dim strDateEnd As Date = dateEnd
             ' The end date is moved to the last day of its month by adding a month and then
             ' subtracting that date's day number. For example, day 15 of month 3 becomes day 15 of
             ' month 4, and minus 15 days gives the last day of month 3. Day 31 of January becomes
             ' 28 February, and minus 28 days gives 31 January.
-            strDateEnd = DateAdd(DateInterval.Day, (DateAdd(DateInterval.Month, 1, strdateEnd).Day) * -1, DateAdd(DateInterval.Month, 1, strdateEnd))
+            strDateEnd = DateAdd(DateInterval.Day, (DateAdd(DateInterval.Month, 1, dateEnd).Day) * -1, DateAdd(DateInterval.Month, 1, dateEnd))
 
             Dim strDateStartFormated As String = Convert.ToDateTime(strDateStart).ToString("yyyy-MM-dd")
             Dim strDateEndFormated As String = Convert.ToDateTime(strDateEnd).ToString("yyyy-MM-dd")

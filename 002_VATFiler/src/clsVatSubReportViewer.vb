@@ -22,29 +22,29 @@ Public Class clsVatSubReportViewer
             If Not IsNothing(dtVat) And dtVat.Rows.Count > 0 Then
                 Dim objVatSubReport As New VATFiler.xtraRptVatSubmission
                 Dim strStartup As String = Application.StartupPath
-                objVatSubReport.lblCompanyName.Text = dtVat(0).Item("cCompanyName").ToString
-                objVatSubReport.lblVatRegNo.Text = dtVat(0).Item("cVatRegNo").ToString
-                objVatSubReport.lblPeriod.Text = GetPeriodFromDate(Convert.ToDateTime(dtVat(0).Item("dEndDate")))
+                objVatSubReport.lblCompanyName.Text = dtVat.Rows(0).Item("cCompanyName").ToString
+                objVatSubReport.lblVatRegNo.Text = dtVat.Rows(0).Item("cVatRegNo").ToString
+                objVatSubReport.lblPeriod.Text = GetPeriodFromDate(Convert.ToDateTime(dtVat.Rows(0).Item("dEndDate")))
                 ' Built as day, short month name and year. The month name comes from the fixed
                 ' table below, so it does not depend on the culture.
-                objVatSubReport.lblStartDate.Text = CStr(Convert.ToDateTime(dtVat(0).Item("dStartDate")).Day) & " " & getMonthInStringForm(Convert.ToDateTime(dtVat(0).Item("dStartDate")).Month) & " " & Convert.ToDateTime(dtVat(0).Item("dStartDate")).Year
-                objVatSubReport.lblEndDate.Text = CStr(Convert.ToDateTime(dtVat(0).Item("dEndDate")).Day) & " " & getMonthInStringForm(Convert.ToDateTime(dtVat(0).Item("dEndDate")).Month) & " " & Convert.ToDateTime(dtVat(0).Item("dEndDate")).Year
-                objVatSubReport.lblDueDate.Text = CStr(Convert.ToDateTime(dtVat(0).Item("dDueDate")).Day) & " " & getMonthInStringForm(Convert.ToDateTime(dtVat(0).Item("dDueDate")).Month) & " " & Convert.ToDateTime(dtVat(0).Item("dDueDate")).Year
+                objVatSubReport.lblStartDate.Text = CStr(Convert.ToDateTime(dtVat.Rows(0).Item("dStartDate")).Day) & " " & getMonthInStringForm(Convert.ToDateTime(dtVat.Rows(0).Item("dStartDate")).Month) & " " & Convert.ToDateTime(dtVat.Rows(0).Item("dStartDate")).Year
+                objVatSubReport.lblEndDate.Text = CStr(Convert.ToDateTime(dtVat.Rows(0).Item("dEndDate")).Day) & " " & getMonthInStringForm(Convert.ToDateTime(dtVat.Rows(0).Item("dEndDate")).Month) & " " & Convert.ToDateTime(dtVat.Rows(0).Item("dEndDate")).Year
+                objVatSubReport.lblDueDate.Text = CStr(Convert.ToDateTime(dtVat.Rows(0).Item("dDueDate")).Day) & " " & getMonthInStringForm(Convert.ToDateTime(dtVat.Rows(0).Item("dDueDate")).Month) & " " & Convert.ToDateTime(dtVat.Rows(0).Item("dDueDate")).Year
                 ' CStr uses the current culture and keeps the decimal's own scale. No currency
                 ' symbol is added.
-                objVatSubReport.lblVatDue.Text = "" & CStr(Convert.ToDecimal(dtVat(0).Item("fVATDueOutput")))
-                objVatSubReport.lblVatDueAcquisition.Text = "" & CStr(Convert.ToDecimal(dtVat(0).Item("fVATDueEC")))
-                objVatSubReport.lblTotalVatDue.Text = "" & CStr(Convert.ToDecimal(dtVat(0).Item("fTotalVAT")))
-                objVatSubReport.lblVatReclaimed.Text = "" & CStr(Convert.ToDecimal(dtVat(0).Item("fInputVATReclaimed")))
-                objVatSubReport.lblNetVat.Text = "" & CStr(Convert.ToDecimal(dtVat(0).Item("fNetVAT")))
-                objVatSubReport.lblTotalSale.Text = "" & CStr(Convert.ToDecimal(dtVat(0).Item("fNetSaleOutput")))
-                objVatSubReport.lblTotalPurchases.Text = "" & CStr(Convert.ToDecimal(dtVat(0).Item("fNetPurchaseInput")))
-                objVatSubReport.lblTotalSupplies.Text = "" & CStr(Convert.ToDecimal(dtVat(0).Item("fNetECSupply")))
-                objVatSubReport.lblTotalAcquisition.Text = "" & CStr(Convert.ToDecimal(dtVat(0).Item("fNetECAquisition")))
+                objVatSubReport.lblVatDue.Text = "" & CStr(Convert.ToDecimal(dtVat.Rows(0).Item("fVATDueOutput")))
+                objVatSubReport.lblVatDueAcquisition.Text = "" & CStr(Convert.ToDecimal(dtVat.Rows(0).Item("fVATDueEC")))
+                objVatSubReport.lblTotalVatDue.Text = "" & CStr(Convert.ToDecimal(dtVat.Rows(0).Item("fTotalVAT")))
+                objVatSubReport.lblVatReclaimed.Text = "" & CStr(Convert.ToDecimal(dtVat.Rows(0).Item("fInputVATReclaimed")))
+                objVatSubReport.lblNetVat.Text = "" & CStr(Convert.ToDecimal(dtVat.Rows(0).Item("fNetVAT")))
+                objVatSubReport.lblTotalSale.Text = "" & CStr(Convert.ToDecimal(dtVat.Rows(0).Item("fNetSaleOutput")))
+                objVatSubReport.lblTotalPurchases.Text = "" & CStr(Convert.ToDecimal(dtVat.Rows(0).Item("fNetPurchaseInput")))
+                objVatSubReport.lblTotalSupplies.Text = "" & CStr(Convert.ToDecimal(dtVat.Rows(0).Item("fNetECSupply")))
+                objVatSubReport.lblTotalAcquisition.Text = "" & CStr(Convert.ToDecimal(dtVat.Rows(0).Item("fNetECAquisition")))
 
                 ' Shows the refund label only when reclaimed VAT exceeds total VAT; for example,
                 ' 100 - 150 = -50 shows it, and zero does not.
-                If (Convert.ToDecimal(dtVat(0).Item("fTotalVAT")) - Convert.ToDecimal(dtVat(0).Item("fInputVATReclaimed"))) < 0 Then
+                If (Convert.ToDecimal(dtVat.Rows(0).Item("fTotalVAT")) - Convert.ToDecimal(dtVat.Rows(0).Item("fInputVATReclaimed"))) < 0 Then
                     objVatSubReport.lblVatRefund.Visible = True
                 End If
 

@@ -255,6 +255,9 @@ Public Class frmDataLocation
                     Common._HMRCSubmitPath = "https://transaction-engine.tax.service.gov.uk/submission"
                     Common._HMRCCheckPath = "https://transaction-engine.tax.service.gov.uk/poll"
                 End If
+                ' A gateway address key present in the config takes the place of the default.
+                Common._HMRCSubmitPath = If(xmlNode.SelectSingleNode("add[@key='" & _hmrcconfig & "']/@value")?.Value, Common._HMRCSubmitPath)
+                Common._HMRCCheckPath = If(xmlNode.SelectSingleNode("add[@key='" & _hmrcstatusconfig & "']/@value")?.Value, Common._HMRCCheckPath)
             End If
         Catch ex As Exception
             Throw ex

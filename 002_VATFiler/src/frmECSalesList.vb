@@ -232,7 +232,7 @@ Public Class frmECSalesList
                     If Not ArrVatReg.Contains(dtEC.Rows(i).Item("VatReg").ToString.Trim()) Then
                         If CheckVat(dtEC.Rows(i).Item("CountryCode").ToString.Trim(), dtEC.Rows(i).Item("VatReg").ToString.Trim()) Then
                             ArrVatReg.Add(dtEC.Rows(i).Item("VatReg").ToString.Trim())
-                            dtEC(i)("bIsValidEntry") = 0 'Valid Entry
+                            dtEC.Rows(i)("bIsValidEntry") = 0 'Valid Entry
                         Else
                             ' A substring test on the message text, so each failing number is
                             ' listed once.
@@ -243,7 +243,7 @@ Public Class frmECSalesList
                                     strNotValidVatIndicator = dtEC.Rows(i).Item("CustomerDesc") & " : " & dtEC.Rows(i).Item("VatReg").ToString.Trim()
                                 End If
                             End If
-                            dtEC(i)("bIsValidEntry") = 1 'Not valid entry
+                            dtEC.Rows(i)("bIsValidEntry") = 1 'Not valid entry
                         End If
                     End If
                 Else

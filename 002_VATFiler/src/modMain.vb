@@ -340,7 +340,7 @@ Public Class clsHMRC
                 .LoadXml(Cs)
                 Cs = .OuterXml
             End With
-            Dim t As New Security.Cryptography.Xml.XmlDsigC14NTransform
+            Dim t As New System.Security.Cryptography.Xml.XmlDsigC14NTransform
             t.LoadInput(xml)
             Dim stream As Stream = t.GetOutput(GetType(Stream))
             ' A VB array bound is the last index, so this allocates Length + 1 bytes. For example,
@@ -401,7 +401,7 @@ Public Class clsHMRC
                 .LoadXml(Cs)
                 Cs = .OuterXml
             End With
-            Dim t As New Security.Cryptography.Xml.XmlDsigC14NTransform
+            Dim t As New System.Security.Cryptography.Xml.XmlDsigC14NTransform
             t.LoadInput(xml)
             Dim stream As Stream = t.GetOutput(GetType(Stream))
             Dim b(stream.Length) As Byte
@@ -507,7 +507,7 @@ Public Class clsHMRC
 
         Try
             Dim strfilename As String
-            strfilename = Common._XMLPath & "\other\poll_" & strFileNamePrefix & ".xml"
+            strfilename = Common._XMLPath & "\Other\poll_" & strFileNamePrefix & ".xml"
             Try
                 If File.Exists(strfilename) Then
                     File.Delete(strfilename)

@@ -21,7 +21,7 @@ Public Class rptSubmittedECSalesList
     Private Sub CloseForm()
         ' The shared reference is cleared before Close. Close raises FormClosing, which disposes
         ' objrpt, and the main window caption is reset afterwards.
-        UIHelper.ECSalesSubmissionReport = Nothing
+        UIHelper.ECSalesListReport = Nothing
         Me.Close()
         UIHelper.frmMainOnlineVAT.lblCaption.Text = "VAT Filer"
     End Sub

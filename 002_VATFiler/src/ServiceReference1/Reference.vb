@@ -40,4 +40,162 @@ Namespace ServiceReference1
         _3 = 2
     End Enum
     
+    <System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+     System.ServiceModel.MessageContractAttribute(WrapperName:="checkVat", WrapperNamespace:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", IsWrapped:=true)>  _
+    Partial Public Class checkVatRequest
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=0)>  _
+        Public countryCode As String
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=1)>  _
+        Public vatNumber As String
+    End Class
+    
+    <System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+     System.ServiceModel.MessageContractAttribute(WrapperName:="checkVatResponse", WrapperNamespace:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", IsWrapped:=true)>  _
+    Partial Public Class checkVatResponse
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=0)>  _
+        Public countryCode As String
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=1)>  _
+        Public vatNumber As String
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=2)>  _
+        Public requestDate As Date
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=3)>  _
+        Public valid As Boolean
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=4)>  _
+        Public name As String
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=5)>  _
+        Public address As String
+    End Class
+    
+    <System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+     System.ServiceModel.MessageContractAttribute(WrapperName:="checkVatApprox", WrapperNamespace:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", IsWrapped:=true)>  _
+    Partial Public Class checkVatApproxRequest
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=0)>  _
+        Public countryCode As String
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=1)>  _
+        Public vatNumber As String
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=2)>  _
+        Public traderName As String
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=3)>  _
+        Public traderCompanyType As String
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=4)>  _
+        Public traderStreet As String
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=5)>  _
+        Public traderPostcode As String
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=6)>  _
+        Public traderCity As String
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=7)>  _
+        Public requesterCountryCode As String
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=8)>  _
+        Public requesterVatNumber As String
+    End Class
+    
+    <System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+     System.ServiceModel.MessageContractAttribute(WrapperName:="checkVatApproxResponse", WrapperNamespace:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", IsWrapped:=true)>  _
+    Partial Public Class checkVatApproxResponse
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=0)>  _
+        Public countryCode As String
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=1)>  _
+        Public vatNumber As String
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=2)>  _
+        Public requestDate As Date
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=3)>  _
+        Public valid As Boolean
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=4)>  _
+        Public traderName As String
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=5)>  _
+        Public traderCompanyType As String
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=6)>  _
+        Public traderAddress As String
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=7)>  _
+        Public traderStreet As String
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=8)>  _
+        Public traderPostcode As String
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=9)>  _
+        Public traderCity As String
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=10)>  _
+        Public traderNameMatch As VATFiler.ServiceReference1.matchCode
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=11)>  _
+        Public traderCompanyTypeMatch As VATFiler.ServiceReference1.matchCode
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=12)>  _
+        Public traderStreetMatch As VATFiler.ServiceReference1.matchCode
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=13)>  _
+        Public traderPostcodeMatch As VATFiler.ServiceReference1.matchCode
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=14)>  _
+        Public traderCityMatch As VATFiler.ServiceReference1.matchCode
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types", Order:=15)>  _
+        Public requestIdentifier As String
+    End Class
+    
+    <System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")>  _
+    Partial Public Class checkVatPortTypeClient
+        Inherits System.ServiceModel.ClientBase(Of VATFiler.ServiceReference1.checkVatPortType)
+        Implements VATFiler.ServiceReference1.checkVatPortType
+        
+        Public Sub New()
+            MyBase.New("checkVatPort")
+        End Sub
+        
+        Public Sub New(ByVal endpointConfigurationName As String)
+            MyBase.New(endpointConfigurationName)
+        End Sub
+        
+        Public Sub New(ByVal endpointConfigurationName As String, ByVal remoteAddress As String)
+            MyBase.New(endpointConfigurationName, remoteAddress)
+        End Sub
+        
+        Public Sub New(ByVal endpointConfigurationName As String, ByVal remoteAddress As System.ServiceModel.EndpointAddress)
+            MyBase.New(endpointConfigurationName, remoteAddress)
+        End Sub
+        
+        Public Sub New(ByVal binding As System.ServiceModel.Channels.Binding, ByVal remoteAddress As System.ServiceModel.EndpointAddress)
+            MyBase.New(binding, remoteAddress)
+        End Sub
+        
+        Public Function checkVat(ByVal request As VATFiler.ServiceReference1.checkVatRequest) As VATFiler.ServiceReference1.checkVatResponse Implements VATFiler.ServiceReference1.checkVatPortType.checkVat
+            Return MyBase.Channel.checkVat(request)
+        End Function
+        
+        Public Function checkVatApprox(ByVal request As VATFiler.ServiceReference1.checkVatApproxRequest) As VATFiler.ServiceReference1.checkVatApproxResponse Implements VATFiler.ServiceReference1.checkVatPortType.checkVatApprox
+            Return MyBase.Channel.checkVatApprox(request)
+        End Function
+    End Class
+    
 End Namespace
