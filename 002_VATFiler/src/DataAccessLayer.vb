@@ -13,12 +13,12 @@ Namespace Global.winDebit
         Private Shared _validPassword As String = Nothing
 
         Private Shared Function GetConnectionString(ByVal providerName As String) As String
-            If providerName = Common._sqliteProviderName Then
-                Return Common._sqliteConnectionString.Replace("\", IO.Path.DirectorySeparatorChar)
-            ElseIf providerName = Common._sqlProviderName Then
-                Return Common._sqlConnectionString
+            If providerName = Global.VATFiler.Common._sqliteProviderName Then
+                Return Global.VATFiler.Common._sqliteConnectionString.Replace("\", IO.Path.DirectorySeparatorChar)
+            ElseIf providerName = Global.VATFiler.Common._sqlProviderName Then
+                Return Global.VATFiler.Common._sqlConnectionString
             Else
-                Return Common._oledbConnectionString
+                Return Global.VATFiler.Common._oledbConnectionString
             End If
         End Function
 
@@ -27,7 +27,7 @@ Namespace Global.winDebit
         ''' engine is registered under the name that appSettings _oledbFactoryName holds.
         ''' </summary>
         Private Shared Function Factory(ByVal providerName As String) As System.Data.Common.DbProviderFactory
-            If providerName = Common._oledbProviderName Then providerName = System.Configuration.ConfigurationManager.AppSettings("_oledbFactoryName")
+            If providerName = Global.VATFiler.Common._oledbProviderName Then providerName = System.Configuration.ConfigurationManager.AppSettings("_oledbFactoryName")
             Return System.Data.Common.DbProviderFactories.GetFactory(providerName)
         End Function
 
@@ -120,11 +120,11 @@ Namespace Global.winDebit
         ''' and keeps the first that opens the database; isPasswordValid then names it.
         ''' </summary>
         Public Shared Function PasswordTest(ByVal cmd As System.Data.Common.DbCommand, ByVal providerName As String) As DataTable
-            Dim connectionString As String = Common._oledbConnectionString
+            Dim connectionString As String = Global.VATFiler.Common._oledbConnectionString
             Dim dt As New DataTable
             Try
                 For Each password As String In _passwords
-                    Common._oledbConnectionString = Text.RegularExpressions.Regex.Replace(connectionString, "Database Password=[^;]*", "Database Password=" & password)
+                    Global.VATFiler.Common._oledbConnectionString = Text.RegularExpressions.Regex.Replace(connectionString, "Database Password=[^;]*", "Database Password=" & password)
                     dt = GetTable(cmd, providerName)
                     If ErrorMessage = String.Empty Then
                         _validPassword = password
@@ -132,7 +132,7 @@ Namespace Global.winDebit
                     End If
                 Next
             Finally
-                Common._oledbConnectionString = connectionString
+                Global.VATFiler.Common._oledbConnectionString = connectionString
             End Try
             Return dt
         End Function
