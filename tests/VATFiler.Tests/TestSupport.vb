@@ -46,3 +46,46 @@ Public Module Reflect
         Return target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(target)
     End Function
 End Module
+
+''' <summary>
+''' Sets the program up as its start and its Data Location screen leave it: the CM+ host's settings
+''' and database, a fresh data folder with the empty database, and the XML folder.
+''' </summary>
+Public Module TestData
+    Public Root As String
+
+    Public Function NewDataFolder() As String
+        Root = Path.Combine(Path.GetTempPath(), "VATFilerTests", Guid.NewGuid().ToString("N"))
+        CMPlus.Setup.Main(New String() {Path.Combine(Root, "CM")})
+        Dim data As String = Path.Combine(Root, "Data")
+        Directory.CreateDirectory(data)
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "VATDB", "OnlineVATDB.db3"), Path.Combine(data, "OnlineVATDB.db3"))
+        Common._dataSource = data
+        Common._sqliteConnectionString = "Data Source = " & data & "\OnlineVATDB.db3"
+        Common._XMLPath = Path.Combine(Root, "XML")
+        Directory.CreateDirectory(Common._XMLPath)
+        Return Root
+    End Function
+
+    ''' <summary>Runs a query on the program's database and returns the table.</summary>
+    Public Function Query(sql As String) As DataTable
+        Dim cmd = DataAccessLayer.GetCommand(Common._sqliteProviderName)
+        cmd.CommandText = sql
+        Dim dt = DataAccessLayer.GetTable(cmd, Common._sqliteProviderName)
+        Assert.Equal("", DataAccessLayer.ErrorMessage)
+        Return dt
+    End Function
+
+    ''' <summary>A fresh data folder with the administrator created and logged in through frmLogin.</summary>
+    Public Function LoginAsAdmin(closer As MessageBoxCloser) As frmMainOnlineVAT
+        NewDataFolder()
+        Dim objAgent As New clsManageAgent
+        objAgent.SaveAdministratorAgent("admin", "admin", "secret")
+        Dim frm As New frmLogin
+        frm.Show()
+        frm.txtUserName.Text = "admin"
+        frm.txtPassword.Text = "secret"
+        frm.btnLogin.PerformClick()
+        Return OnlineVATReturn.BIZ.UIHelper.frmMainOnlineVAT
+    End Function
+End Module
