@@ -58,7 +58,9 @@ Namespace Global.winDebit
         End Function
 
         ''' <summary>
-        ''' Fills a table from the command; with withSchema the table also takes the key columns.
+        ''' Fills a table from the command. Most callers pass True as a third argument; no caller
+        ''' reads key information, and a key column of a LEFT JOIN's outer table can be null, so
+        ''' the table is filled without keys either way.
         ''' </summary>
         Public Shared Function GetTable(ByVal cmd As System.Data.Common.DbCommand, ByVal providerName As String, Optional ByVal withSchema As Boolean = False) As DataTable
             Dim dt As New DataTable
@@ -67,7 +69,6 @@ Namespace Global.winDebit
                 Using con As System.Data.Common.DbConnection = OpenConnection(cmd, providerName)
                     Dim adapter As System.Data.Common.DbDataAdapter = Factory(providerName).CreateDataAdapter()
                     adapter.SelectCommand = cmd
-                    If withSchema Then adapter.MissingSchemaAction = MissingSchemaAction.AddWithKey
                     adapter.Fill(dt)
                 End Using
             Catch ex As Exception

@@ -1,8 +1,8 @@
 // Stands in for Pervasive's Distributed Tuning Objects (DTOLib2) as VAT Filer calls them: a session
 // connects to this machine only, and registers a database name with its DDF and data folders.
-// The names are kept in Pervasive/databases.txt under the user's application-data folder (one line
-// a name: name, DDF folder, data folder, tab-separated), where PsqlConnection and later sessions
-// find them again.
+// The names are kept in Pervasive/databases.txt under the user's application-data folder as it is
+// at each call ($XDG_CONFIG_HOME, else ~/.config), one line a name: name, DDF folder, data folder,
+// tab-separated; PsqlConnection and later sessions find them there again.
 using System;
 using System.IO;
 using System.Linq;
@@ -16,7 +16,7 @@ namespace DTOLib2
 
     public class DtoSession
     {
-        static readonly string file = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Pervasive", "databases.txt");
+        static string file => Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Pervasive", "databases.txt");
 
         public DtoDatabases Databases { get; } = new DtoDatabases();
 

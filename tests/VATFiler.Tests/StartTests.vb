@@ -54,9 +54,11 @@ Public Class StartTests
         Finally
             Common._applicationConfigFile = "VATFiler.exe.config"
         End Try
+        Dim debugMode As Boolean = Common._DebugMode
+        Common._DebugMode = False
         Assert.Equal(data, Common._dataSource)
         Assert.True(Directory.Exists(Path.Combine(root, "Other XML")))
-        Assert.True(Common._DebugMode)
+        Assert.True(debugMode)
         Assert.Equal("http://127.0.0.1:1/submission", Common._HMRCSubmitPath)
         Assert.Equal("https://test-transaction-engine.tax.service.gov.uk/poll", Common._HMRCCheckPath)
     End Sub
