@@ -333,6 +333,7 @@ Public Class clsFileHMRCVAT
 
                     End If
                 Else
+                    strStatus = "error"
                     sb.Append("RaisedBy : " & ds.Tables(strErrorName).Rows(0)("RaisedBy"))
                     sb.Append(vbCrLf & "Error Number : " & ds.Tables(strErrorName).Rows(0)("Number"))
                     sb.Append(vbCrLf & "Error Type : " & ds.Tables(strErrorName).Rows(0)("Type"))
