@@ -97,6 +97,8 @@ namespace DevExpress.XtraEditors
         string Shown => AllowHtmlString ? Val.StripHtml(Text) : Text;
         Font DrawFont => Appearance.Font ?? Font;
         protected override void OnTextChanged(EventArgs e) { base.OnTextChanged(e); Fit(); Invalidate(); }
+        /// <summary>Behind its siblings: WinForms transparency shows only the parent, so a label grown past its editor would hide it.</summary>
+        protected override void OnCreateControl() { base.OnCreateControl(); if (Dock == DockStyle.None) SendToBack(); }
         void Fit()
         {
             if (mode == LabelAutoSizeMode.None || mode == LabelAutoSizeMode.Vertical || Dock != DockStyle.None) return;
