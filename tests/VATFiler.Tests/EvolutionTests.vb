@@ -1,0 +1,186 @@
+''' <summary>
+''' Jobs 10, 12, 16 and 19 on the sample Pastel Evolution company (stubs/SqlServer/EvolutionSample.sql, whose
+''' header gives the expected figures), read through the SQL Server and SMO stand-ins.
+''' </summary>
+Public Class EvolutionTests
+
+    ''' <summary>Answers Yes to the questions the code asks and closes the other boxes, keeping their texts.</summary>
+    Public Class YesCloser
+        Inherits MessageBoxCloser
+        Implements IDisposable
+        Private WithEvents timerYes As New Timer With {.Interval = 50}
+
+        Public Sub New()
+            MyBase.Dispose()
+            timerYes.Start()
+        End Sub
+
+        Private Sub timerYes_Tick(sender As Object, e As EventArgs) Handles timerYes.Tick
+            For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
+                If frm.GetType().Name = "MessageBoxForm" Then
+                    Messages.Add(CStr(GetPrivate(frm, "msgbox_text")))
+                    If CType(GetPrivate(frm, "msgbox_buttons"), MessageBoxButtons) = MessageBoxButtons.YesNo Then frm.DialogResult = DialogResult.Yes Else frm.Close()
+                End If
+            Next
+        End Sub
+
+        ''' <summary>Also closes the dialogs the test left open, so that later tests find only their own.</summary>
+        Public Shadows Sub Dispose() Implements IDisposable.Dispose
+            For Each frm In Application.OpenForms.Cast(Of Form).Where(Function(f) TypeOf f Is frmEvolutionCompanyMaster OrElse TypeOf f Is frmLinkCompanyMaster OrElse
+                                                                           TypeOf f Is frmMapping OrElse TypeOf f Is frmSubmiVAT OrElse TypeOf f Is frmECSalesList).ToList()
+                frm.Close()
+            Next
+            timerYes.Stop()
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' Logs in, makes the sample company on a server of its own in the config's stand-in folder and a VAT
+    ''' company (linked to Pastel) through frmCompanyMaster, ID 1; returns the server name.
+    ''' </summary>
+    Private Shared Function Setup(closer As MessageBoxCloser) As String
+        TestData.LoginAsAdmin(closer)
+        Dim server As String = "EVO" & Guid.NewGuid().ToString("N")
+        Dim script As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/SqlServer/make-sample.sh"))
+        Using p = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("sh", String.Join(" ", script, System.Configuration.ConfigurationManager.AppSettings("SqlServerStandInFolder"), server)) With {.UseShellExecute = False})
+            p.WaitForExit()
+        End Using
+        Dim frm As New frmCompanyMaster
+        frm.Show()
+        frm.txtCompanyName.Text = "Evo VAT Ltd"
+        frm.txtVatRegNo.Text = "123456789"
+        frm.txtHRMCUserName.Text = "user"
+        frm.txtHRMCPassword.Text = "secret"
+        frm.chkLinkingToSage.Checked = True
+        frm.btnSave.PerformClick()
+        Return server
+    End Function
+
+    ''' <summary>
+    ''' Saves the Evolution company as frmEvolutionCompanyMaster's Test connection and Save do (their own
+    ''' SqlConnection needs a real SQL Server): SMO's connection string, company name from Entities.
+    ''' </summary>
+    Private Shared Function SaveEvolutionCompany(server As String) As Integer
+        Dim smo As New Microsoft.SqlServer.Management.Smo.Server
+        smo.ConnectionContext.ServerInstance = server
+        smo.ConnectionContext.LoginSecure = True
+        smo.ConnectionContext.DatabaseName = "EvoSample"
+        Common._sqlConnectionString = smo.ConnectionContext.ConnectionString
+        Dim objEvo As New clsManageEvolutionCompany
+        objEvo.InsertEvolutionComapny(objEvo.ReadCompanyName_FromEvolutionDB(), server, smo.ConnectionContext.ConnectionString, "EvoSample")
+        Return CInt(TestData.Query("select max(PK_EvolutionCompanyID) from MstEvolutionCompany").Rows(0)(0))
+    End Function
+
+    ''' <summary>Links VAT company 1 to the Evolution company through frmLinkCompanyMaster's Evolution option.</summary>
+    Private Shared Sub LinkByForm(evoID As Integer)
+        Dim frm As New frmLinkCompanyMaster With {.IsNewLinking = True}
+        frm.Show()
+        frm.rbEvolution.Checked = True
+        frm.lookupVAT.EditValue = 1L
+        frm.lookupEvolution.EditValue = CLng(evoID)
+        frm.btnLinkCompany.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub EvolutionCompanyIsListedSavedAndDeletedUnlessLinked()
+        Using closer As New YesCloser
+            Dim server = Setup(closer)
+            Dim frm As New frmEvolutionCompanyMaster
+            frm.Show()
+            frm.cmb_Server.Text = "NoSuchServer"
+            CallPrivate(frm, "Fill_Database_Combo")
+            Assert.Equal(0, frm.cmb_DB.Properties.Items.Count)
+            frm.cmb_Server.Text = server
+            CallPrivate(frm, "Fill_Database_Combo")
+            Assert.Equal(New Object() {"EvoSample"}, frm.cmb_DB.Properties.Items.Cast(Of Object).ToArray())
+            Dim evoID = SaveEvolutionCompany(server)
+
+            CallPrivate(OnlineVATReturn.BIZ.UIHelper.frmMainOnlineVAT, "OpenLink", "Pastel Evolution Company")
+            Dim manage = OnlineVATReturn.BIZ.UIHelper.ManageEvolutionCompany
+            Assert.Equal("Evolution Sample Trading Ltd", manage.gvCompany.GetRowCellValue(0, "cCompanyName"))
+            LinkByForm(evoID)
+            manage.BarbtnDeleteCompany.PerformClick()
+            Assert.Equal("Cannot delete record since it is in use.", closer.Last)
+            Call New clsManageCompany().UnLinkCompany(1)
+            manage.BarbtnDeleteCompany.PerformClick()
+            Assert.Equal("Record deleted successfully.", closer.Last)
+            Assert.Equal(0, manage.gvCompany.RowCount)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub VATCompanyIsLinkedToTheEvolutionCompanyAndUnlinked()
+        Using closer As New YesCloser
+            Dim evoID = SaveEvolutionCompany(Setup(closer))
+            LinkByForm(0)
+            Assert.Equal("Select Pastel Evolution company.", closer.Last)
+            LinkByForm(evoID)
+            Assert.Equal("Linking successfully done.", closer.Last)
+            LinkByForm(evoID)
+            Assert.Equal("Linking already present.", closer.Last)
+            CallPrivate(OnlineVATReturn.BIZ.UIHelper.frmMainOnlineVAT, "OpenLink", "Link Company")
+            Dim manage = OnlineVATReturn.BIZ.UIHelper.ManageLinkCompany
+            Assert.Equal("Evolution Sample Trading Ltd NO", manage.gvLink.GetRowCellValue(0, "SageCompanyName") & " " & manage.gvLink.GetRowCellValue(0, "bIsPartnerCompany"))
+            manage.barnbtnDeleteLink.PerformClick()
+            Assert.Equal("Record deleted successfully.", closer.Last)
+            Assert.Equal(0, TestData.Query("select * from TrnCompanyLinking").Rows.Count)
+        End Using
+    End Sub
+
+    ''' <summary>A new return of schedule 1 with the boxes imported; VAT due on EC acquisitions entered as 0.</summary>
+    Private Shared Function Import() As frmSubmiVAT
+        Dim vat As New frmSubmiVAT With {.VATScheduleID = 1, .IsNew = True, .IsLinkedToSageCompany = True, .VATCompanyID = 1}
+        vat.Show()
+        vat.rdbImport.Checked = True
+        vat.txtVATDueEC.Text = "0"
+        Return vat
+    End Function
+
+    ''' <summary>Maps the six boxes in frmMapping to tax codes or GL account links and imports them.</summary>
+    Private Shared Function MapAndImport(byTaxType As Boolean, ParamArray codes As Object()) As String
+        Dim mapping As New frmMapping With {.CompanyID = 1}
+        mapping.Show()
+        If byTaxType Then mapping.rdbEvo_TaxTypes.Checked = True Else mapping.rdbEVO_GLAccounts.Checked = True
+        mapping.lookupVATDue_Evolution.EditValue = codes(0)
+        mapping.lookupReclaimed_Evolution.EditValue = codes(1)
+        mapping.lookupNetSale_Evolution.EditValue = codes(2)
+        mapping.lookupNetPurchase_Evolution.EditValue = codes(3)
+        mapping.lookupNetEC_Evolution.EditValue = codes(4)
+        mapping.lookupNetECAcq_Evolution.EditValue = codes(5)
+        mapping.btnMapp.PerformClick()
+        Dim vat = Import()
+        Return String.Join(" ", vat.txtVATDueOutput.Text, vat.txtTOtalVatReclaimed.Text, vat.txtNetSalesOutPut.Text, vat.txtNetPurchaseInput.Text,
+                           vat.txtNetECSupply.Text, vat.txtNetECAquisition.Text, vat.txtTotalVAT.Text, vat.txtNetVAT.Text)
+    End Function
+
+    <Fact>
+    Public Sub VATReturnBoxesAreImportedByTaxRateOrGLAccountMapping()
+        Using closer As New YesCloser
+            LinkByForm(SaveEvolutionCompany(Setup(closer)))
+            ' The end date is moved to the month's end, so 20 and 31 March count.
+            Call New clsManageVATSchedule().InsertUpdateVATSchedules(0, "Q1 2024", 1, #1/1/2024#, #3/15/2024#, #5/7/2024#, "")
+            Assert.True(Import().rdbManaul.Checked)
+            Assert.Equal("GL accounts are not mapped for selected company.", closer.Last)
+            Assert.Equal("-1000 322 -5000 1610 -8751 2000 -1000 1322", MapAndImport(True, "S", "I", "S", "I", "E", "A"))
+            Assert.Equal("Mapping sucessfully mapped.", closer.Last)
+            ' Only Current Liability accounts are offered: 2200, 2201, 2300 (nothing posted) and 2100.
+            Assert.Equal("-1000 322 0 -3632 0 0 -1000 1322", MapAndImport(False, 4, 5, 10, 3, 10, 10))
+            Assert.Equal("Mapping sucessfully updated.", closer.Last)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ECSalesLinesAreImportedFromTheEvolutionCompany()
+        Using closer As New YesCloser
+            LinkByForm(SaveEvolutionCompany(Setup(closer)))
+            Call New clsManageECSchedule().InsertUpdateECSchedules(0, "Q1 2024", 1, #1/1/2024#, #3/31/2024#, #4/14/2024#, "")
+            Dim frm As New frmECSalesList With {.ECScheduleID = 1, .IsNew = True, .IsLinkedToSageCompany = True, .VATCompanyID = 1}
+            frm.Show()
+            frm.rdbImport.Checked = True
+            ' One line a transaction, pence dropped; GB, the receipt and 31 March (TxDate < end date) are left out.
+            Assert.Equal({"C002 DE 123456789 5000", "C003 FR 12345678901 3250", "C002 DE 123456789 -500"},
+                         CType(frm.grdECSales.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r("CustomerCode"), r("CountryCode"), r("VatReg"), r("TotalSale"))))
+        End Using
+    End Sub
+
+End Class
