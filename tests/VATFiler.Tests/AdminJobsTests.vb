@@ -1,52 +1,3 @@
-''' <summary>
-''' Drives what the code opens modally: each message box gets Answer (its text kept in Messages), and
-''' a modal form of a type given to OnShown runs its action once it shows.
-''' </summary>
-Public Class Driver
-    Implements IDisposable
-
-    Private WithEvents timerDrive As New Timer With {.Interval = 50}
-    Private ReadOnly actions As New List(Of KeyValuePair(Of Type, Action(Of Form)))
-    Public ReadOnly Messages As New List(Of String)
-    Public Answer As DialogResult = DialogResult.Yes
-
-    Public Sub New()
-        timerDrive.Start()
-    End Sub
-
-    Public Sub OnShown(Of T As Form)(act As Action(Of T))
-        actions.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) act(CType(f, T))))
-    End Sub
-
-    Private Sub timerDrive_Tick(sender As Object, e As EventArgs) Handles timerDrive.Tick
-        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If frm.GetType().Name = "MessageBoxForm" Then
-                If frm.DialogResult = DialogResult.None Then
-                    Messages.Add(CStr(GetPrivate(frm, "msgbox_text")))
-                    frm.DialogResult = Answer
-                End If
-            ElseIf frm.Modal AndAlso frm.Visible Then
-                Dim i = actions.FindIndex(Function(a) a.Key Is frm.GetType())
-                If i >= 0 Then
-                    Dim act = actions(i).Value
-                    actions.RemoveAt(i)
-                    frm.BeginInvoke(act, frm)
-                End If
-            End If
-        Next
-    End Sub
-
-    Public ReadOnly Property Last As String
-        Get
-            Return Messages.LastOrDefault()
-        End Get
-    End Property
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        timerDrive.Stop()
-    End Sub
-End Class
-
 ''' <summary>The steps the administration tests share.</summary>
 Public Module AdminSteps
     ''' <summary>A non-public property (the designer's Private WithEvents controls).</summary>
@@ -61,15 +12,6 @@ Public Module AdminSteps
         list(1) = name : list(19) = name : list(20) = agent.OneWayEncrypt("pw") : list(21) = isAdmin
         agent.SaveAgent(True, list, False)
     End Sub
-
-    Public Function Login(name As String, password As String) As frmMainOnlineVAT
-        Dim frm As New frmLogin
-        frm.Show()
-        frm.txtUserName.Text = name
-        frm.txtPassword.Text = password
-        frm.btnLogin.PerformClick()
-        Return OnlineVATReturn.BIZ.UIHelper.frmMainOnlineVAT
-    End Function
 
     ''' <summary>Gets past the licence gate (refused on this machine) as a registered start would.</summary>
     Public Function Behind(main As frmMainOnlineVAT) As frmMainOnlineVAT
@@ -95,22 +37,12 @@ Public Module AdminSteps
         Return panel.Controls.Cast(Of Control).FirstOrDefault()
     End Function
 
-    ''' <summary>
-    ''' The program reads its config by name from its own folder; the test host's folder is another,
-    ''' so the name climbs from there to the file beside the program's assembly, which it writes.
-    ''' </summary>
+    ''' <summary>Has the program read its config from the file beside its assembly, which it writes; returns that file.</summary>
     Public Function ProgramConfig() As String
         Dim config As String = Assembly.GetAssembly(GetType(frmDataLocation)).Location & ".config"
-        Common._applicationConfigFile = String.Concat(Enumerable.Repeat("../", 20)) & config.TrimStart("/"c)
+        TestData.UseConfig(config)
         Return config
     End Function
-
-    Public Sub FillCompany(f As frmCompanyMaster, name As String)
-        f.txtCompanyName.Text = name
-        f.txtVatRegNo.Text = "123456789"
-        f.txtHRMCUserName.Text = "user"
-        f.txtHRMCPassword.Text = "secret"
-    End Sub
 End Module
 
 Public Class AdminJobsTests
@@ -122,7 +54,7 @@ Public Class AdminJobsTests
         Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\LanviRia", False)
         Dim data1 As String = Common._dataSource, data2 As String = Path.Combine(root, "Moved"), xmlFolder As String = Path.Combine(root, "X")
         Try
-            Using driver As New Driver
+            Using driver As New MessageBoxCloser
                 Dim frm As New frmDataLocation
                 frm.Show()
                 frm.txtDataSource.Text = ""
@@ -171,7 +103,7 @@ Public Class AdminJobsTests
     <Fact>
     Public Sub FirstRunAdministratorNeedsTheConfirmedPassword()
         TestData.NewDataFolder()
-        Using driver As New Driver
+        Using driver As New MessageBoxCloser
             Dim frm As New frmAdminUser
             frm.Show()
             frm.txtPassword.Text = "secret"
@@ -192,7 +124,7 @@ Public Class AdminJobsTests
     Public Sub LoginRefusesEmptyFieldsAndWrongPasswordsThenOpensTheMainWindow()
         TestData.NewDataFolder()
         Call New clsManageAgent().SaveAdministratorAgent("admin", "admin", "secret")
-        Using driver As New Driver
+        Using driver As New MessageBoxCloser
             Dim frm As New frmLogin
             frm.Show()
             frm.btnLogin.PerformClick()
@@ -215,8 +147,8 @@ Public Class AdminJobsTests
     <Fact>
     Public Sub ScreenRightsFollowTheKindOfUser()
         Const all As String = "VAT Company,Pastel Partner Company,Pastel Evolution Company,Users,Link Company,Assign User to Company,VAT Schedule,Add/Edit VAT Return,Submit VAT to HMRC Gateway,EC Sales Schedule,Add EC Sales Details,Submit EC Sales List to HMRC,VAT Returns Submission Report,VAT Returns Overdue Report,EC Sales Submission Report"
-        Using driver As New Driver
-            Dim main = TestData.LoginAsAdmin(Nothing)
+        Using driver As New MessageBoxCloser
+            Dim main = TestData.LoginAsAdmin()
             ' Unregistered (this machine): everything off but the licence agreement.
             Assert.Equal("Licence Agreement", Enabled(main))
             Assert.Equal(1L, TestData.Query("select iUserID from MstSetting").Rows(0)(0))
@@ -233,8 +165,8 @@ Public Class AdminJobsTests
 
     <Fact>
     Public Sub EachNavigationItemOpensItsScreenInTheMainPanel()
-        Using driver As New Driver
-            Dim main = Behind(TestData.LoginAsAdmin(Nothing))
+        Using driver As New MessageBoxCloser
+            Dim main = Behind(TestData.LoginAsAdmin())
             Dim dataLocation As frmDataLocation = Nothing
             driver.OnShown(Of frmDataLocation)(Sub(f)
                                                    dataLocation = f
@@ -270,8 +202,8 @@ Public Class AdminJobsTests
 
     <Fact>
     Public Sub ExitAsksLogoutReturnsToLoginLicenceAndAboutShowTheirDialogs()
-        Using driver As New Driver
-            Dim main = Behind(TestData.LoginAsAdmin(Nothing))
+        Using driver As New MessageBoxCloser
+            Dim main = Behind(TestData.LoginAsAdmin())
             Dim about As String = Nothing
             driver.OnShown(Of Aboutus)(Sub(f)
                                            about = f.lblProductName.Text & " " & f.lblVersion.Text
@@ -299,8 +231,8 @@ Public Class AdminJobsTests
 
     <Fact>
     Public Sub CompanyAddIsLicensedThenEditAndDeleteWhenUnused()
-        Using driver As New Driver
-            Dim main = Behind(TestData.LoginAsAdmin(Nothing))
+        Using driver As New MessageBoxCloser(DialogResult.Yes)
+            Dim main = Behind(TestData.LoginAsAdmin())
             Dim companies As frmManageCompany = Open(main, "VAT Company")
             Common.MaxCompanies = 0
             companies.barbtnAddCompany.PerformClick()
@@ -331,19 +263,16 @@ Public Class AdminJobsTests
             companies.gvCompany.FocusedRowHandle = 1
             companies.BarBtnDeleteCompany.PerformClick()
             Assert.Equal("Record deleted successfully.", driver.Last)
-            Assert.Equal(New Object() {"Acme Trading Ltd"}, TestData.Query("select cCompanyName from MstCompany").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
+            Assert.Equal(New Object() {"Acme Trading Ltd"}, TestData.Rows("select cCompanyName from MstCompany").Select(Function(r) r(0)))
             Assert.Equal(3, driver.Messages.Where(Function(m) m = "Record saved successfully.").Count())
         End Using
     End Sub
 
     <Fact>
     Public Sub CompanyNeedsAUniqueNameVatNumberHmrcLoginAndAWholeEcLogin()
-        Using driver As New Driver
-            TestData.LoginAsAdmin(Nothing)
-            Dim first As New frmCompanyMaster
-            first.Show()
-            FillCompany(first, "Acme Ltd")
-            first.btnSave.PerformClick()
+        Using driver As New MessageBoxCloser
+            TestData.LoginAsAdmin()
+            NewCompany("Acme Ltd")
             Dim frm As New frmCompanyMaster
             frm.Show()
             FillCompany(frm, "acme ltd")
@@ -376,19 +305,13 @@ Public Class AdminJobsTests
 
     <Fact>
     Public Sub CompanyAuditLogListsChangesExportsAndPreviews()
-        Using driver As New Driver
-            Dim main = Behind(TestData.LoginAsAdmin(Nothing))
-            Dim frm As New frmCompanyMaster
-            frm.Show()
-            FillCompany(frm, "Acme Ltd")
-            frm.btnSave.PerformClick()
+        Using driver As New MessageBoxCloser
+            Dim main = Behind(TestData.LoginAsAdmin())
+            NewCompany("Acme Ltd")
             Dim companies As frmManageCompany = Open(main, "VAT Company")
             Dim file As String = Path.Combine(TestData.Root, "audit.xls")
             Dim rows As Integer, preview As String = Nothing
-            driver.OnShown(Of frmSaveFileDialog)(Sub(f)
-                                                     CType(Prop(f, "txtLocation"), Control).Text = file
-                                                     CType(Prop(f, "btnOK"), DevExpress.XtraEditors.SimpleButton).PerformClick()
-                                                 End Sub)
+            driver.OnShown(Of frmSaveFileDialog)(Sub(f) Find(f, "txtLocation").Text = file, "btnOK")
             driver.OnShown(Of Form)(Sub(f)
                                         preview = f.Text
                                         f.Close()
@@ -409,8 +332,8 @@ Public Class AdminJobsTests
 
     <Fact>
     Public Sub UsersAddEditAndDeleteButNotTheAdministratorOrAUserInUse()
-        Using driver As New Driver
-            Dim main = Behind(TestData.LoginAsAdmin(Nothing))
+        Using driver As New MessageBoxCloser(DialogResult.Yes)
+            Dim main = Behind(TestData.LoginAsAdmin())
             Dim users As frmManageAgents = Open(main, "Users")
             driver.OnShown(Of frmAgentMaster)(Sub(f)
                                                   Assert.Equal("2", f.txtAgentID.Text)
@@ -441,14 +364,14 @@ Public Class AdminJobsTests
             users.gvManageAgent.FocusedRowHandle = 0
             users.barbtnDelete.PerformClick()
             Assert.Equal("You cannot delete system administrator.", driver.Last)
-            Assert.Equal(New Object() {"admin"}, TestData.Query("select cUserName from MstAgent").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
+            Assert.Equal(New Object() {"admin"}, TestData.Rows("select cUserName from MstAgent").Select(Function(r) r(0)))
         End Using
     End Sub
 
     <Fact>
     Public Sub UserNeedsItsFieldsAConfirmedPasswordAndAUniqueIdAndUserName()
-        Using driver As New Driver
-            TestData.LoginAsAdmin(Nothing)
+        Using driver As New MessageBoxCloser
+            TestData.LoginAsAdmin()
             Dim frm As New frmAgentMaster With {.IsNewAgent = True}
             frm.Show()
             frm.btnSave.PerformClick()
@@ -474,13 +397,10 @@ Public Class AdminJobsTests
 
     <Fact>
     Public Sub AssignUserToCompanyAndRemoveIt()
-        Using driver As New Driver
-            Dim main = Behind(TestData.LoginAsAdmin(Nothing))
+        Using driver As New MessageBoxCloser(DialogResult.Yes)
+            Dim main = Behind(TestData.LoginAsAdmin())
             AddUser("ann", 0)
-            Dim frm As New frmCompanyMaster
-            frm.Show()
-            FillCompany(frm, "Acme Ltd")
-            frm.btnSave.PerformClick()
+            NewCompany("Acme Ltd")
             Dim assigned As frmManageAgentsToComapany = Open(main, "Assign User to Company")
             driver.OnShown(Of frmAssignCompanyToAgentMaster)(Sub(f)
                                                                  f.btnAssign.PerformClick()
@@ -501,8 +421,8 @@ Public Class AdminJobsTests
 
     <Fact>
     Public Sub ManagePermissionsAreWhatTheUsersMainWindowEnables()
-        Using driver As New Driver
-            Dim main = Behind(TestData.LoginAsAdmin(Nothing))
+        Using driver As New MessageBoxCloser
+            Dim main = Behind(TestData.LoginAsAdmin())
             AddUser("manager", 1)
             AddUser("clerk", 0)
             Dim permissions As frmAssignAgentScreen = Open(main, "Manage Permissions")

@@ -9,14 +9,8 @@ Public Class ViesStandIn
     Private ReadOnly server As Process
 
     Public Sub New()
-        Dim bin As String = AppDomain.CurrentDomain.BaseDirectory
-        Dim exe As String = Path.GetFullPath(Path.Combine(bin, "../../../../../stubs/VIES/bin", New DirectoryInfo(bin).Parent.Name, "net48/VIES.exe"))
-        Dim free As New System.Net.Sockets.TcpListener(System.Net.IPAddress.Loopback, 0)
-        free.Start()
-        Dim port As Integer = CType(free.LocalEndpoint, System.Net.IPEndPoint).Port
-        free.Stop()
-        server = Process.Start(New ProcessStartInfo(exe, port.ToString()) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        server.StandardOutput.ReadLine()
+        Dim port As Integer
+        server = TestData.StandIn("VIES", port)
         CType(System.Configuration.ConfigurationManager.GetSection("system.serviceModel/client"), System.ServiceModel.Configuration.ClientSection).Endpoints(0).Address = New Uri("http://127.0.0.1:" & port & "/")
     End Sub
 
@@ -27,22 +21,6 @@ End Class
 
 Public Class EcSalesTests
     Implements IClassFixture(Of ViesStandIn)
-
-    ''' <summary>Runs the action on the dialog of type T once the code under test shows it (ShowDialog blocks).</summary>
-    Private Shared Sub OnDialog(Of T As Form)(act As Action(Of T))
-        Dim tm As New Timer With {.Interval = 100}
-        AddHandler tm.Tick, Sub()
-                                Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Modal)
-                                If f Is Nothing Then Return
-                                tm.Stop()
-                                Try
-                                    act(f)
-                                Finally
-                                    f.Close()
-                                End Try
-                            End Sub
-        tm.Start()
-    End Sub
 
     ''' <summary>Types the text into the cell of the EC Sales grid as a user does (a drop-down cell picks the item).</summary>
     Private Shared Sub Enter(frm As frmECSalesList, row As Integer, col As DevExpress.XtraGrid.Columns.GridColumn, text As String)
@@ -78,22 +56,14 @@ Public Class EcSalesTests
     End Sub
 
     ''' <summary>Logs in, adds a VAT company and an EC schedule with the program's forms, and opens Add EC Sales Details.</summary>
-    Private Shared Function OpenEcSales(closer As MessageBoxCloser) As frmManageECSalesList
-        Dim main = TestData.LoginAsAdmin(closer)
-        Dim company As New frmCompanyMaster
-        company.Show()
-        company.txtCompanyName.Text = "Harbour Trading Ltd"
-        company.txtVatRegNo.Text = "GB123456789"
-        company.txtHRMCUserName.Text = "harbour"
-        company.txtHRMCPassword.Text = "secret"
-        company.btnSave.PerformClick()
+    Private Shared Function OpenEcSales() As frmManageECSalesList
+        TestData.LoginAsAdmin()
         Dim schedule As New frmECScheduleMaster
         schedule.Show()
         schedule.txtScheduleTitle.Text = "January"
-        schedule.lkpCompany.EditValue = TestData.Query("select PK_CompanyID from MstCompany").Rows(0)(0)
+        schedule.lkpCompany.EditValue = NewCompany("Harbour Trading Ltd")
         schedule.btnSave.PerformClick()
-        Reflect.CallPrivate(main, "OpenLink", "Add EC Sales Details")
-        Dim manage = OnlineVATReturn.BIZ.UIHelper.ManageECSalesSchedule
+        Dim manage = OpenScreen(Of frmManageECSalesList)("Add EC Sales Details")
         manage.btnShowAll.PerformClick()
         Return manage
     End Function
@@ -101,14 +71,14 @@ Public Class EcSalesTests
     <Fact>
     Public Sub ManualLinesAreCheckedWithViesAndSavedWithTheUnknownNumberMarked()
         Using closer As New MessageBoxCloser
-            Dim manage = OpenEcSales(closer)
-            OnDialog(Of frmECSalesList)(Sub(frm)
-                                            frm.rdbEnterManually.Checked = True
-                                            EnterLine(frm, 0, "Nordwind", "Germany", "811907980", "1500")
-                                            EnterLine(frm, 1, "Lac Services", "France", "12345678901", "2300")
-                                            Enter(frm, 1, frm.grdColIndicator, "3-Services")
-                                            Save(frm)
-                                        End Sub)
+            Dim manage = OpenEcSales()
+            closer.OnShown(Of frmECSalesList)(Sub(frm)
+                                                  frm.rdbEnterManually.Checked = True
+                                                  EnterLine(frm, 0, "Nordwind", "Germany", "811907980", "1500")
+                                                  EnterLine(frm, 1, "Lac Services", "France", "12345678901", "2300")
+                                                  Enter(frm, 1, frm.grdColIndicator, "3-Services")
+                                                  Save(frm)
+                                              End Sub, "btnExit")
             manage.btnAddEC.PerformClick()
             Assert.Equal("VAT numbers are invalid for following Customers." & vbCrLf & "Lac Services : 12345678901", closer.Messages(closer.Messages.Count - 2))
             Assert.Equal("Record saved successfully.", closer.Last)
@@ -120,14 +90,14 @@ Public Class EcSalesTests
     <Fact>
     Public Sub ServiceFaultAbortsTheSaveWithItsMessage()
         Using closer As New MessageBoxCloser
-            Dim manage = OpenEcSales(closer)
-            OnDialog(Of frmECSalesList)(Sub(frm)
-                                            frm.rdbEnterManually.Checked = True
-                                            EnterLine(frm, 0, "Nordwind", "Germany", "811907980", "1500")
-                                            ' 13 characters: the service answers with the fault INVALID_INPUT.
-                                            EnterLine(frm, 1, "Ferri", "Italy", "1234567890123", "700")
-                                            Save(frm)
-                                        End Sub)
+            Dim manage = OpenEcSales()
+            closer.OnShown(Of frmECSalesList)(Sub(frm)
+                                                  frm.rdbEnterManually.Checked = True
+                                                  EnterLine(frm, 0, "Nordwind", "Germany", "811907980", "1500")
+                                                  ' 13 characters: the service answers with the fault INVALID_INPUT.
+                                                  EnterLine(frm, 1, "Ferri", "Italy", "1234567890123", "700")
+                                                  Save(frm)
+                                              End Sub, "btnExit")
             manage.btnAddEC.PerformClick()
             Assert.Equal("INVALID_INPUT", closer.Last)
             Assert.Equal(0L, TestData.Query("select count(*) from TrnECSales").Rows(0)(0))
@@ -137,21 +107,21 @@ Public Class EcSalesTests
     <Fact>
     Public Sub SaveNeedsCountryAndTotalAndEachIndicatorOncePerCustomer()
         Using closer As New MessageBoxCloser
-            Dim manage = OpenEcSales(closer)
+            Dim manage = OpenEcSales()
             Dim copied As Object = Nothing
-            OnDialog(Of frmECSalesList)(Sub(frm)
-                                            frm.rdbEnterManually.Checked = True
-                                            EnterLine(frm, 0, "Acme", "", "123", "0")
-                                            Save(frm)
-                                            Enter(frm, 0, frm.gcCountryCode, "Germany")
-                                            Save(frm)
-                                            Enter(frm, 0, frm.gcTotalSale, "100")
-                                            ' Typing the customer on the last line adds a new line; a VAT number goes to every line of that customer and country.
-                                            Enter(frm, 0, frm.gcCust, "Acme")
-                                            EnterLine(frm, 1, "Acme", "Germany", "811907980", "200")
-                                            copied = frm.gvECSalesList.GetRowCellValue(0, "VatReg")
-                                            Save(frm)
-                                        End Sub)
+            closer.OnShown(Of frmECSalesList)(Sub(frm)
+                                                  frm.rdbEnterManually.Checked = True
+                                                  EnterLine(frm, 0, "Acme", "", "123", "0")
+                                                  Save(frm)
+                                                  Enter(frm, 0, frm.gcCountryCode, "Germany")
+                                                  Save(frm)
+                                                  Enter(frm, 0, frm.gcTotalSale, "100")
+                                                  ' Typing the customer on the last line adds a new line; a VAT number goes to every line of that customer and country.
+                                                  Enter(frm, 0, frm.gcCust, "Acme")
+                                                  EnterLine(frm, 1, "Acme", "Germany", "811907980", "200")
+                                                  copied = frm.gvECSalesList.GetRowCellValue(0, "VatReg")
+                                                  Save(frm)
+                                              End Sub, "btnExit")
             manage.btnAddEC.PerformClick()
             Assert.Equal({"Please select Country for the Customer 'Acme'", "Please enter TotalSupply value greater than zero for the Customer 'Acme'",
                           "You have selected same indicator values with same country for following customers." & vbCrLf & "You can select indicator value for same customer with same country only once." & vbCrLf & "Acme" & vbCrLf},

@@ -4,55 +4,15 @@
 ''' </summary>
 Public Class EvolutionTests
 
-    ''' <summary>Answers Yes to the questions the code asks and closes the other boxes, keeping their texts.</summary>
-    Public Class YesCloser
-        Inherits MessageBoxCloser
-        Implements IDisposable
-        Private WithEvents timerYes As New Timer With {.Interval = 50}
-
-        Public Sub New()
-            MyBase.Dispose()
-            timerYes.Start()
-        End Sub
-
-        Private Sub timerYes_Tick(sender As Object, e As EventArgs) Handles timerYes.Tick
-            For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                If frm.GetType().Name = "MessageBoxForm" Then
-                    Messages.Add(CStr(GetPrivate(frm, "msgbox_text")))
-                    If CType(GetPrivate(frm, "msgbox_buttons"), MessageBoxButtons) = MessageBoxButtons.YesNo Then frm.DialogResult = DialogResult.Yes Else frm.Close()
-                End If
-            Next
-        End Sub
-
-        ''' <summary>Also closes the dialogs the test left open, so that later tests find only their own.</summary>
-        Public Shadows Sub Dispose() Implements IDisposable.Dispose
-            For Each frm In Application.OpenForms.Cast(Of Form).Where(Function(f) TypeOf f Is frmEvolutionCompanyMaster OrElse TypeOf f Is frmLinkCompanyMaster OrElse
-                                                                           TypeOf f Is frmMapping OrElse TypeOf f Is frmSubmiVAT OrElse TypeOf f Is frmECSalesList).ToList()
-                frm.Close()
-            Next
-            timerYes.Stop()
-        End Sub
-    End Class
-
     ''' <summary>
     ''' Logs in, makes the sample company on a server of its own in the config's stand-in folder and a VAT
     ''' company (linked to Pastel) through frmCompanyMaster, ID 1; returns the server name.
     ''' </summary>
-    Private Shared Function Setup(closer As MessageBoxCloser) As String
-        TestData.LoginAsAdmin(closer)
+    Private Shared Function Setup() As String
+        TestData.LoginAsAdmin()
         Dim server As String = "EVO" & Guid.NewGuid().ToString("N")
-        Dim script As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/SqlServer/make-sample.sh"))
-        Using p = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("sh", String.Join(" ", script, System.Configuration.ConfigurationManager.AppSettings("SqlServerStandInFolder"), server)) With {.UseShellExecute = False})
-            p.WaitForExit()
-        End Using
-        Dim frm As New frmCompanyMaster
-        frm.Show()
-        frm.txtCompanyName.Text = "Evo VAT Ltd"
-        frm.txtVatRegNo.Text = "123456789"
-        frm.txtHRMCUserName.Text = "user"
-        frm.txtHRMCPassword.Text = "secret"
-        frm.chkLinkingToSage.Checked = True
-        frm.btnSave.PerformClick()
+        TestData.Sh("stubs/SqlServer/make-sample.sh", System.Configuration.ConfigurationManager.AppSettings("SqlServerStandInFolder") & " " & server)
+        NewCompany("Evo VAT Ltd", True)
         Return server
     End Function
 
@@ -68,7 +28,7 @@ Public Class EvolutionTests
         Common._sqlConnectionString = smo.ConnectionContext.ConnectionString
         Dim objEvo As New clsManageEvolutionCompany
         objEvo.InsertEvolutionComapny(objEvo.ReadCompanyName_FromEvolutionDB(), server, smo.ConnectionContext.ConnectionString, "EvoSample")
-        Return CInt(TestData.Query("select max(PK_EvolutionCompanyID) from MstEvolutionCompany").Rows(0)(0))
+        Return NewestID("MstEvolutionCompany", "PK_EvolutionCompanyID")
     End Function
 
     ''' <summary>Links VAT company 1 to the Evolution company through frmLinkCompanyMaster's Evolution option.</summary>
@@ -83,8 +43,8 @@ Public Class EvolutionTests
 
     <Fact>
     Public Sub EvolutionCompanyIsListedSavedAndDeletedUnlessLinked()
-        Using closer As New YesCloser
-            Dim server = Setup(closer)
+        Using closer As New MessageBoxCloser(DialogResult.Yes)
+            Dim server = Setup()
             Dim frm As New frmEvolutionCompanyMaster
             frm.Show()
             frm.cmb_Server.Text = "NoSuchServer"
@@ -95,8 +55,7 @@ Public Class EvolutionTests
             Assert.Equal(New Object() {"EvoSample"}, frm.cmb_DB.Properties.Items.Cast(Of Object).ToArray())
             Dim evoID = SaveEvolutionCompany(server)
 
-            CallPrivate(OnlineVATReturn.BIZ.UIHelper.frmMainOnlineVAT, "OpenLink", "Pastel Evolution Company")
-            Dim manage = OnlineVATReturn.BIZ.UIHelper.ManageEvolutionCompany
+            Dim manage = OpenScreen(Of frmManageEvolutionCompany)("Pastel Evolution Company")
             Assert.Equal("Evolution Sample Trading Ltd", manage.gvCompany.GetRowCellValue(0, "cCompanyName"))
             LinkByForm(evoID)
             manage.BarbtnDeleteCompany.PerformClick()
@@ -110,16 +69,15 @@ Public Class EvolutionTests
 
     <Fact>
     Public Sub VATCompanyIsLinkedToTheEvolutionCompanyAndUnlinked()
-        Using closer As New YesCloser
-            Dim evoID = SaveEvolutionCompany(Setup(closer))
+        Using closer As New MessageBoxCloser(DialogResult.Yes)
+            Dim evoID = SaveEvolutionCompany(Setup())
             LinkByForm(0)
             Assert.Equal("Select Pastel Evolution company.", closer.Last)
             LinkByForm(evoID)
             Assert.Equal("Linking successfully done.", closer.Last)
             LinkByForm(evoID)
             Assert.Equal("Linking already present.", closer.Last)
-            CallPrivate(OnlineVATReturn.BIZ.UIHelper.frmMainOnlineVAT, "OpenLink", "Link Company")
-            Dim manage = OnlineVATReturn.BIZ.UIHelper.ManageLinkCompany
+            Dim manage = OpenScreen(Of frmManageLinkCompany)("Link Company")
             Assert.Equal("Evolution Sample Trading Ltd NO", manage.gvLink.GetRowCellValue(0, "SageCompanyName") & " " & manage.gvLink.GetRowCellValue(0, "bIsPartnerCompany"))
             manage.barnbtnDeleteLink.PerformClick()
             Assert.Equal("Record deleted successfully.", closer.Last)
@@ -155,8 +113,8 @@ Public Class EvolutionTests
 
     <Fact>
     Public Sub VATReturnBoxesAreImportedByTaxRateOrGLAccountMapping()
-        Using closer As New YesCloser
-            LinkByForm(SaveEvolutionCompany(Setup(closer)))
+        Using closer As New MessageBoxCloser
+            LinkByForm(SaveEvolutionCompany(Setup()))
             ' The end date is moved to the month's end, so 20 and 31 March count.
             Call New clsManageVATSchedule().InsertUpdateVATSchedules(0, "Q1 2024", 1, #1/1/2024#, #3/15/2024#, #5/7/2024#, "")
             Assert.True(Import().rdbManaul.Checked)
@@ -171,8 +129,8 @@ Public Class EvolutionTests
 
     <Fact>
     Public Sub ECSalesLinesAreImportedFromTheEvolutionCompany()
-        Using closer As New YesCloser
-            LinkByForm(SaveEvolutionCompany(Setup(closer)))
+        Using closer As New MessageBoxCloser
+            LinkByForm(SaveEvolutionCompany(Setup()))
             Call New clsManageECSchedule().InsertUpdateECSchedules(0, "Q1 2024", 1, #1/1/2024#, #3/31/2024#, #4/14/2024#, "")
             Dim frm As New frmECSalesList With {.ECScheduleID = 1, .IsNew = True, .IsLinkedToSageCompany = True, .VATCompanyID = 1}
             frm.Show()

@@ -7,14 +7,8 @@ Public Class GatewayFixture
     Private ReadOnly gateway As Process
 
     Public Sub New()
-        Dim bin As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c)
-        Dim exe As String = Path.GetFullPath(Path.Combine(bin, "../../../../../stubs/HMRCGateway/bin", Path.GetFileName(Path.GetDirectoryName(bin)), "net48/HMRCGateway.exe"))
-        Dim free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        free.Start()
-        Dim port As Integer = CType(free.LocalEndpoint, Net.IPEndPoint).Port
-        free.Stop()
-        gateway = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        gateway.StandardOutput.ReadLine()
+        Dim port As Integer
+        gateway = TestData.StandIn("HMRCGateway", port)
         ' As Common.CheckDefaultSettings sets them from _TestHMRCSubmitURL / _TestHMRCCheckURL.
         Common._HMRCSubmitPath = "http://127.0.0.1:" & port & "/submission"
         Common._HMRCCheckPath = "http://127.0.0.1:" & port & "/poll"
@@ -23,41 +17,6 @@ Public Class GatewayFixture
     Public Sub Dispose() Implements IDisposable.Dispose
         gateway.Kill()
         gateway.WaitForExit()
-    End Sub
-End Class
-
-''' <summary>
-''' Answers the program's dialogs while alive: message boxes with Yes (texts kept), frmMessageDisplay
-''' (caption and text kept), and any other modal form (its type name kept; OnDialog sees it first).
-''' </summary>
-Public Class DialogAnswerer
-    Implements IDisposable
-    Private WithEvents timerAnswer As New Timer With {.Interval = 50}
-    Public ReadOnly Messages As New List(Of String)
-    Public OnDialog As Action(Of Form)
-
-    Public Sub New()
-        timerAnswer.Start()
-    End Sub
-
-    Private Sub timerAnswer_Tick(sender As Object, e As EventArgs) Handles timerAnswer.Tick
-        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If frm.GetType().Name = "MessageBoxForm" Then
-                Messages.Add(CStr(GetPrivate(frm, "msgbox_text")))
-                frm.DialogResult = DialogResult.Yes
-            ElseIf TypeOf frm Is frmMessageDisplay Then
-                Messages.Add(frm.Text & ": " & CType(frm, frmMessageDisplay).txtDetails.Text)
-                frm.Close()
-            ElseIf frm.Modal Then
-                Messages.Add(frm.GetType().Name & " " & frm.Text)
-                If OnDialog IsNot Nothing Then OnDialog(frm)
-                frm.Close()
-            End If
-        Next
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        timerAnswer.Stop()
     End Sub
 End Class
 
@@ -70,7 +29,7 @@ Public Class GatewayTests
     ''' </summary>
     Private Shared Function SaveCompany(id As Integer, password As String, Optional ecPassword As String = "") As Integer
         Using closer As New MessageBoxCloser
-            If id = 0 Then TestData.LoginAsAdmin(closer)
+            If id = 0 Then TestData.LoginAsAdmin()
             Dim frm As New frmCompanyMaster With {.CompanyID = id}
             frm.Show()
             frm.txtCompanyName.Text = "Acme Ltd"
@@ -86,13 +45,13 @@ Public Class GatewayTests
             frm.btnSave.PerformClick()
             Assert.Equal("Record saved successfully.", closer.Last)
         End Using
-        Return CInt(TestData.Query("select max(PK_CompanyID) from MstCompany").Rows(0)(0))
+        Return NewestID("MstCompany", "PK_CompanyID")
     End Function
 
     ''' <summary>A VAT schedule for Q1 2024 with a return saved through clsSubmitVatReturn.</summary>
     Private Shared Sub NewVatReturn(company As Integer)
         Call New clsManageVATSchedule().InsertUpdateVATSchedules(0, "Q1 2024", company, #1/1/2024#, #3/31/2024#, #5/7/2024#, "")
-        Call New clsSubmitVatReturn().InsertVATReturn(CInt(TestData.Query("select max(PK_VatSheduleID) from MstVatSchedule").Rows(0)(0)), True, 1000D, 0D, 1000D, 400D, 600D, 5000D, 2000D, 0D, 0D, 0D)
+        Call New clsSubmitVatReturn().InsertVATReturn(NewestID("MstVatSchedule", "PK_VatSheduleID"), True, 1000D, 0D, 1000D, 400D, 600D, 5000D, 2000D, 0D, 0D, 0D)
     End Sub
 
     ''' <summary>An EC schedule for March 2024 with two lines entered by hand.</summary>
@@ -104,18 +63,8 @@ Public Class GatewayTests
         Next
         lines.Rows.Add("Bonjour SA", "FR", firstVatNo, 1500, 0, 0)
         lines.Rows.Add("Hallo GmbH", "DE", "123456789", 2500, 3, 0)
-        Call New clsManageECSalesList().InsertECSales(CInt(TestData.Query("select max(PK_ECSheduleID) from MstECSchedule").Rows(0)(0)), lines, True)
+        Call New clsManageECSalesList().InsertECSales(NewestID("MstECSchedule", "PK_ECSheduleID"), lines, True)
     End Sub
-
-    ''' <summary>Opens a screen as the main form's navigation does; returns the form it shows.</summary>
-    Private Shared Function OpenScreen(Of T As Form)(caption As String) As T
-        CallPrivate(OnlineVATReturn.BIZ.UIHelper.frmMainOnlineVAT, "OpenLink", caption)
-        Return OnlineVATReturn.BIZ.UIHelper.frmMainOnlineVAT.Controls.Find("panelMain", True)(0).Controls.OfType(Of T).Single()
-    End Function
-
-    Private Shared Function Rows(sql As String) As DataRow()
-        Return TestData.Query(sql).Rows.Cast(Of DataRow).ToArray()
-    End Function
 
     <Fact>
     Public Sub SubmitXmlCarriesTheIRmarkOfItsBody()
@@ -148,7 +97,7 @@ Public Class GatewayTests
         NewVatReturn(SaveCompany(0, "testing1"))
         Dim frm = OpenScreen(Of frmFileVATReturnsWithHMRCGateway)("Submit VAT to HMRC Gateway")
         Dim history As DataTable = Nothing
-        Using answerer As New DialogAnswerer With {.OnDialog = Sub(f) If TypeOf f Is frmActionHistory Then history = CType(f, frmActionHistory).grdActionHistory.DataSource}
+        Using answerer As New MessageBoxCloser(DialogResult.Yes)
             frm.btnShowAll.PerformClick()
             frm.btnProcess.PerformClick()
             Assert.Equal("Do you want to submit VAT details for selected record ?", answerer.Messages(0))
@@ -156,6 +105,7 @@ Public Class GatewayTests
             Assert.Equal({"Do you want to print report?", "Form xtraRptVatSubmission"}, answerer.Messages.Skip(2))
             Assert.Equal(0, frm.gvVAT.RowCount)
             frm.btnActionHistory.PerformClick()
+            history = answerer.Seen.OfType(Of frmActionHistory).Single().grdActionHistory.DataSource
             Dim report = OpenScreen(Of rptSubmitedVat)("VAT Returns Submission Report")
             report.gvVAT.FocusedRowHandle = 0
             report.barBtnViewReport.PerformClick()
@@ -176,14 +126,14 @@ Public Class GatewayTests
         Dim company = SaveCompany(0, "wrong")
         NewVatReturn(company)
         Dim frm = OpenScreen(Of frmFileVATReturnsWithHMRCGateway)("Submit VAT to HMRC Gateway")
-        Dim view As frmSubmiVAT = Nothing
-        Using answerer As New DialogAnswerer With {.OnDialog = Sub(f) view = TryCast(f, frmSubmiVAT)}
+        Using answerer As New MessageBoxCloser(DialogResult.Yes)
             frm.btnShowAll.PerformClick()
             frm.btnCheckStatus.PerformClick()
             frm.btnProcess.PerformClick()
             Assert.Equal("error", frm.gvVAT.GetRowCellValue(0, "cStatus"))
             frm.btnCheckStatus.PerformClick()
             frm.btnView.PerformClick()
+            Dim view = answerer.Seen.OfType(Of frmSubmiVAT).Single()
             Assert.Equal({"VAT details not submitted to HMRC gateway.", "Do you want to submit VAT details for selected record ?"}, answerer.Messages.Take(2))
             Assert.StartsWith("Error: RaisedBy : Gateway" & vbCrLf & "Error Number : 1046" & vbCrLf & "Error Type : fatal" & vbCrLf & "Error Text : Authentication Failure.", answerer.Messages(2))
             ' The rejected request was deleted from the gateway, so the status check finds none.
@@ -193,7 +143,7 @@ Public Class GatewayTests
         End Using
         Assert.Equal(Rows("select cSubmitXML from TrnVATSubmitted").Single()(0), File.ReadAllBytes(Path.GetTempPath() & "-Q1 2024.xml"))
         SaveCompany(company, "testing1")
-        Using answerer As New DialogAnswerer
+        Using answerer As New MessageBoxCloser(DialogResult.Yes)
             frm.btnProcess.PerformClick()
             Assert.Equal("Do you want to Re-submit VAT Return for selected record ?", answerer.Messages(0))
             Assert.StartsWith("Success: VAT Accepted by HMRC gateway.", answerer.Messages(1))
@@ -208,13 +158,14 @@ Public Class GatewayTests
         NewEcSchedule(company, "12345678901")
         Dim frm = OpenScreen(Of frmSubmitECSalesListWithHMRCGateway)("Submit EC Sales List to HMRC")
         Dim history As DataTable = Nothing
-        Using answerer As New DialogAnswerer With {.OnDialog = Sub(f) If TypeOf f Is frmECActionHistory Then history = CType(f, frmECActionHistory).grdECActionHistory.DataSource}
+        Using answerer As New MessageBoxCloser(DialogResult.Yes)
             frm.btnShowAll.PerformClick()
             frm.btnProcess.PerformClick()
             Assert.Equal("Error", frm.gvEC.GetRowCellValue(0, "cStatus"))
             frm.btnCheck.PerformClick()
             frm.btnView.PerformClick()
             frm.btnHistory.PerformClick()
+            history = answerer.Seen.OfType(Of frmECActionHistory).Single().grdECActionHistory.DataSource
             Assert.Equal("Do you want to submit EC Sales details for selected record ?", answerer.Messages(0))
             Assert.StartsWith("Error: RaisedBy : Gateway" & vbCrLf & "Error Number : 1046", answerer.Messages(1))
             Assert.StartsWith("Error: RaisedBy : Gateway" & vbCrLf & "Error Number : 2000", answerer.Messages(2))
@@ -226,7 +177,7 @@ Public Class GatewayTests
         Assert.Equal(2, Text.RegularExpressions.Regex.Matches(xml, "<EuropeanSale>").Count)
         Assert.Contains("<VATCore:TaxMonth>Mar</VATCore:TaxMonth>", xml)
         SaveCompany(company, "testing1", "testing2")
-        Using answerer As New DialogAnswerer
+        Using answerer As New MessageBoxCloser(DialogResult.Yes)
             frm.btnProcess.PerformClick()
             Assert.Equal({"Do you want to Re-submit EC Sales details for selected record ?", "Success: EC Sales details Submitted sucessfully." & vbCrLf & "Total Tax : 4000" & vbCrLf & "Declaration Reference Number: 1" & vbCrLf & "Total Acknowledged Lines: 2"}, answerer.Messages)
         End Using
@@ -241,13 +192,13 @@ Public Class GatewayTests
         Dim company = SaveCompany(0, "testing1")
         NewEcSchedule(company, "")
         Dim frm = OpenScreen(Of frmSubmitECSalesListWithHMRCGateway)("Submit EC Sales List to HMRC")
-        Using answerer As New DialogAnswerer
+        Using answerer As New MessageBoxCloser(DialogResult.Yes)
             frm.btnShowAll.PerformClick()
             frm.btnProcess.PerformClick()
             Assert.Equal("HMRC login Details for EC Sales are not entered for selected company.", answerer.Messages.Last)
         End Using
         SaveCompany(company, "testing1", "testing2")
-        Using answerer As New DialogAnswerer
+        Using answerer As New MessageBoxCloser(DialogResult.Yes)
             frm.btnProcess.PerformClick()
             frm.btnCheck.PerformClick()
             Assert.Equal({"Do you want to submit EC Sales details for selected record ?", "Please enter VAT Registration Number for : Bonjour SA.", "EC Sales details not submitted to HMRC gateway."}, answerer.Messages)

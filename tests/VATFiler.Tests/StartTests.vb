@@ -42,13 +42,10 @@ Public Class StartTests
     Public Sub DefaultSettingsComeFromTheConfig()
         Dim root = TestData.NewDataFolder()
         Dim data As String = Path.Combine(root, "Other data")
-        ' The program reads the file by this name in its own folder; the test host's folder is not
-        ' the test's, so the name climbs out of it to the test's root.
-        Dim config As String = String.Concat(Enumerable.Repeat("../", 20)) & root.TrimStart("/"c) & "/VATFiler.exe.config"
         File.WriteAllText(Path.Combine(root, "VATFiler.exe.config"),
             "<configuration><appSettings><add key=""_dataSource"" value=""" & data & """ /><add key=""_XMLPath"" value=""" & Path.Combine(root, "Other XML") & """ />" &
             "<add key=""_IsLive"" value=""0"" /><add key=""_DebugMode"" value=""1"" /><add key=""_TestHMRCSubmitURL"" value=""http://127.0.0.1:1/submission"" /></appSettings></configuration>")
-        Common._applicationConfigFile = config
+        TestData.UseConfig(Path.Combine(root, "VATFiler.exe.config"))
         Try
             Call New Common().CheckDefaultSettings()
         Finally

@@ -1,84 +1,8 @@
-''' <summary>
-''' Answers what the code under test opens modally: each message box is recorded and answered with
-''' Answer (Yes unless set; an OK box just closes), and the first shown form of a type given to
-''' [On] is handed to its action, which fills it and clicks its button.
-''' </summary>
-Public Class VatDialogs
-    Implements IDisposable
-
-    Private WithEvents tmr As New Timer With {.Interval = 50}
-    Private ReadOnly seen As New HashSet(Of Form)
-    Private ReadOnly acts As New List(Of Tuple(Of Type, Action(Of Form)))
-    Public ReadOnly Messages As New List(Of String)
-    Public Answer As DialogResult = DialogResult.Yes
-    Public Failure As Exception
-
-    Public Sub New()
-        tmr.Start()
-    End Sub
-
-    ''' <summary>The next shown T is handed to act, then its button of that name (if given) is clicked; if either fails, the form is closed and the failure kept.</summary>
-    Public Sub [On](Of T As Form)(act As Action(Of T), Optional button As String = Nothing)
-        acts.Add(Tuple.Create(GetType(T), New Action(Of Form)(Sub(f)
-                                                                   Try
-                                                                       act(CType(f, T))
-                                                                       If button IsNot Nothing Then CallByName(f.Controls.Find(button, True)(0), "PerformClick", CallType.Method)
-                                                                   Catch ex As Exception
-                                                                       Failure = ex
-                                                                       f.Close()
-                                                                   End Try
-                                                               End Sub)))
-    End Sub
-
-    Public ReadOnly Property Last As String
-        Get
-            Return Messages.LastOrDefault()
-        End Get
-    End Property
-
-    Private Sub tmr_Tick(sender As Object, e As EventArgs) Handles tmr.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Visible OrElse Not f.Modal OrElse Not seen.Add(f) Then Continue For
-            If f.GetType().Name = "MessageBoxForm" Then
-                Messages.Add(CStr(GetPrivate(f, "msgbox_text")))
-                f.DialogResult = Answer
-            Else
-                Dim a = acts.FirstOrDefault(Function(x) x.Item1 Is If(TypeOf f Is PrintPreviewDialog, GetType(Form), f.GetType()))
-                If a Is Nothing Then seen.Remove(f) : Continue For
-                acts.Remove(a)
-                f.BeginInvoke(a.Item2, f)
-            End If
-        Next
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        tmr.Stop()
-        If Failure IsNot Nothing Then Throw Failure
-        Assert.Empty(acts)
-    End Sub
-End Class
-
 Public Class VatJobsTests
-    ''' <summary>Logs in as admin and adds a VAT company per name through clsManageCompany, as frmCompanyMaster saves it.</summary>
+    ''' <summary>Logs in as admin and adds a VAT company per name.</summary>
     Private Shared Function Companies(ParamArray names As String()) As Integer()
-        TestData.LoginAsAdmin(Nothing)
-        Dim c As New clsManageCompany
-        Return names.Select(Function(n)
-                                c.InsertUpdateCompany(New ArrayList From {0, n, "", "", "", "", 0, "", "", "", "", "", "", "", 0, "", "", "", "user", "secret", 0, "123456789"})
-                                Return c.GetNewestCompany()
-                            End Function).ToArray()
-    End Function
-
-    ''' <summary>Opens a screen as the main window's navigation does.</summary>
-    Private Shared Function Open(Of T As Form)(link As String) As T
-        Dim main = OnlineVATReturn.BIZ.UIHelper.frmMainOnlineVAT
-        CallPrivate(main, "OpenLink", link)
-        Return CType(CType(GetPrivate(main, "_panelMain"), Control).Controls(0), T)
-    End Function
-
-    ''' <summary>The form's control of that name, late bound.</summary>
-    Private Shared Function Find(f As Form, name As String) As Object
-        Return f.Controls.Find(name, True)(0)
+        TestData.LoginAsAdmin()
+        Return names.Select(Function(n) NewCompany(n)).ToArray()
     End Function
 
     ''' <summary>Fills a schedule form (VAT or EC, same control names): start, end and due dates; then clicks Save.</summary>
@@ -96,38 +20,38 @@ Public Class VatJobsTests
     End Function
 
     ''' <summary>Exports through the bar item and its save dialog; returns the written file's text.</summary>
-    Private Shared Function Export(d As VatDialogs, item As DevExpress.XtraBars.BarItem, name As String) As String
+    Private Shared Function Export(d As MessageBoxCloser, item As DevExpress.XtraBars.BarItem, name As String) As String
         Dim file = Path.Combine(TestData.Root, name)
-        d.On(Of frmSaveFileDialog)(Sub(f) Find(f, "txtLocation").Text = file, "btnOK")
+        d.OnShown(Of frmSaveFileDialog)(Sub(f) Find(f, "txtLocation").Text = file, "btnOK")
         item.PerformClick()
         Assert.Equal("Data successfully saved.", d.Last)
         Return IO.File.ReadAllText(file)
     End Function
 
     ''' <summary>Opens the print preview through the bar item; returns its title once it has shown, and closes it.</summary>
-    Private Shared Function Preview(d As VatDialogs, item As DevExpress.XtraBars.BarItem) As String
+    Private Shared Function Preview(d As MessageBoxCloser, item As DevExpress.XtraBars.BarItem) As String
         Dim title As String = Nothing
-        d.On(Of Form)(Sub(f)
-                          title = f.Text
-                          f.Close()
-                      End Sub)
+        d.OnShown(Of Form)(Sub(f)
+                               title = f.Text
+                               f.Close()
+                           End Sub)
         item.PerformClick()
         Return title
     End Function
 
     <Fact>
     Public Sub VatScheduleAddFilterGenerateEditDelete()
-        Using d As New VatDialogs
+        Using d As New MessageBoxCloser(DialogResult.Yes)
             Dim ids = Companies("Alpha", "Beta")
-            Dim frm = Open(Of frmManageVATSchedule)("VAT Schedule")
-            d.On(Of frmScheduleMaster)(Sub(f) Fill(f, "Alpha Q1", ids(0), #1/15/2023#, #3/10/2023#, #4/30/2023#))
+            Dim frm = OpenScreen(Of frmManageVATSchedule)("VAT Schedule")
+            d.OnShown(Of frmScheduleMaster)(Sub(f) Fill(f, "Alpha Q1", ids(0), #1/15/2023#, #3/10/2023#, #4/30/2023#))
             frm.btnAdd.PerformClick()
             Assert.Equal("Record saved successfully.", d.Last)
             Assert.Equal({"Alpha Q1|2023-01-01|2023-03-31|2023-04-30"}, Rows("select cScheduleTitle, dStartDate, dEndDate, dDueDate from MstVatSchedule"))
 
             frm.lkpCompany.EditValue = ids(1)
-            d.On(Of frmAutoGenerate)(Sub(f) Find(f, "cmbDuration").SelectedIndex = 0, "BtnOK")
-            d.On(Of frmInputDate)(Sub(f) f.dtScheduleStartDate.EditValue = #4/15/2023#, "btnOk")
+            d.OnShown(Of frmAutoGenerate)(Sub(f) Find(f, "cmbDuration").SelectedIndex = 0, "BtnOK")
+            d.OnShown(Of frmInputDate)(Sub(f) f.dtScheduleStartDate.EditValue = #4/15/2023#, "btnOk")
             frm.btnAUtoGenerateSchedule.PerformClick()
             Dim beta = Rows("select cScheduleTitle, dStartDate, dEndDate, dDueDate from MstVatSchedule where FK_CompanyID = " & ids(1) & " order by dStartDate")
             Assert.Equal(12, beta.Length)
@@ -138,7 +62,7 @@ Public Class VatJobsTests
             Assert.Equal(13, frm.gvVAT.RowCount)
 
             frm.gvVAT.FocusedRowHandle = 0
-            d.On(Of frmScheduleMaster)(Sub(f) f.txtScheduleTitle.Text = "Alpha 2023 Q1", "btnSave")
+            d.OnShown(Of frmScheduleMaster)(Sub(f) f.txtScheduleTitle.Text = "Alpha 2023 Q1", "btnSave")
             frm.btnEdit.PerformClick()
             Assert.Equal({"Alpha 2023 Q1"}, Rows("select cScheduleTitle from MstVatSchedule where FK_CompanyID = " & ids(0)))
 
@@ -152,7 +76,7 @@ Public Class VatJobsTests
             Assert.Empty(Rows("select * from MstVatSchedule where FK_CompanyID = " & ids(0)))
             Assert.Equal(12, frm.gvVAT.RowCount)
             Dim locked As Boolean
-            d.On(Of frmScheduleMaster)(Sub(f) locked = Not f.btnSave.Enabled, "btnExit")
+            d.OnShown(Of frmScheduleMaster)(Sub(f) locked = Not f.btnSave.Enabled, "btnExit")
             frm.btnEdit.PerformClick()
             Assert.True(locked)
         End Using
@@ -160,7 +84,7 @@ Public Class VatJobsTests
 
     <Fact>
     Public Sub SchedulesAreSnappedToMonthsOrderedAndMayNotOverlap()
-        Using d As New VatDialogs
+        Using d As New MessageBoxCloser
             Dim ids = Companies("Alpha", "Beta")
             Dim save = Function(f As Form, c As Integer, start As Date, [end] As Date, due As Date) As String
                            f.Show()
@@ -196,16 +120,16 @@ Public Class VatJobsTests
 
     <Fact>
     Public Sub EcScheduleAddFilterGenerateEditDelete()
-        Using d As New VatDialogs
+        Using d As New MessageBoxCloser(DialogResult.Yes)
             Dim ids = Companies("Alpha", "Beta")
-            Dim frm = Open(Of frmManageECSchedule)("EC Sales Schedule")
-            d.On(Of frmECScheduleMaster)(Sub(f) Fill(f, "Alpha Q1", ids(0), #1/15/2023#, #3/10/2023#, #4/30/2023#))
+            Dim frm = OpenScreen(Of frmManageECSchedule)("EC Sales Schedule")
+            d.OnShown(Of frmECScheduleMaster)(Sub(f) Fill(f, "Alpha Q1", ids(0), #1/15/2023#, #3/10/2023#, #4/30/2023#))
             frm.btnAdd.PerformClick()
             Assert.Equal({"Alpha Q1|2023-01-01|2023-03-31|2023-04-30"}, Rows("select cScheduleTitle, dStartDate, dEndDate, dDueDate from MstECSchedule"))
 
             frm.lkpCompany.EditValue = ids(1)
-            d.On(Of frmAutoGenerate)(Sub(f) Find(f, "cmbDuration").SelectedIndex = 2, "BtnOK")
-            d.On(Of frmInputDate)(Sub(f) f.dtScheduleStartDate.EditValue = #4/15/2023#, "btnOk")
+            d.OnShown(Of frmAutoGenerate)(Sub(f) Find(f, "cmbDuration").SelectedIndex = 2, "BtnOK")
+            d.OnShown(Of frmInputDate)(Sub(f) f.dtScheduleStartDate.EditValue = #4/15/2023#, "btnOk")
             frm.btnAUtoGenerateSchedule.PerformClick()
             Assert.Equal({"Beta Jun 2023|2023-04-01|2023-06-30|2023-07-31", "Beta Sep 2023|2023-07-01|2023-09-30|2023-10-31", "Beta Dec 2023|2023-10-01|2023-12-31|2024-01-31", "Beta Mar 2024|2024-01-01|2024-03-31|2024-04-30"},
                          Rows("select cScheduleTitle, dStartDate, dEndDate, dDueDate from MstECSchedule where FK_CompanyID = " & ids(1) & " order by dStartDate"))
@@ -214,7 +138,7 @@ Public Class VatJobsTests
             Assert.Equal(5, frm.gvEC.RowCount)
 
             frm.gvEC.FocusedRowHandle = 0
-            d.On(Of frmECScheduleMaster)(Sub(f) f.txtScheduleTitle.Text = "Alpha 2023 Q1", "btnSave")
+            d.OnShown(Of frmECScheduleMaster)(Sub(f) f.txtScheduleTitle.Text = "Alpha 2023 Q1", "btnSave")
             frm.btnEdit.PerformClick()
             Assert.Equal({"Alpha 2023 Q1"}, Rows("select cScheduleTitle from MstECSchedule where FK_CompanyID = " & ids(0)))
 
@@ -238,13 +162,13 @@ Public Class VatJobsTests
 
     <Fact>
     Public Sub VatReturnEnteredByHandSavedEditedAndItsHistoryShown()
-        Using d As New VatDialogs
+        Using d As New MessageBoxCloser
             Dim ids = Companies("Alpha")
             Call New clsManageVATSchedule().InsertUpdateVATSchedules(0, "Alpha Q1", ids(0), #1/1/2023#, #3/31/2023#, #5/7/2023#, "")
-            Dim frm = Open(Of frmManageSubmitVATReturn)("Add/Edit VAT Return")
+            Dim frm = OpenScreen(Of frmManageSubmitVATReturn)("Add/Edit VAT Return")
             frm.lkpCompany.EditValue = ids(0)
             Assert.Equal(1, frm.gvVAT.RowCount)
-            d.On(Of frmSubmiVAT)(Sub(f) Boxes(f, "1000.50", "20", "300", "5000", "1500", "0", "100", "0"), "btnSubmit")
+            d.OnShown(Of frmSubmiVAT)(Sub(f) Boxes(f, "1000.50", "20", "300", "5000", "1500", "0", "100", "0"), "btnSubmit")
             frm.btnSubmit.PerformClick()
             Assert.Equal("Record saved successfully.", d.Last)
             Dim sql = "select bIsManual, fVATDueOutput, fVATDueEC, fTotalVAT, fInputVATReclaimed, fNetVAT, fNetSaleOutput, fNetPurchaseInput, fNetECSupply, fNetECAquisition, fAASBalancePayment, bIsProcessed from TrnVatReturns"
@@ -252,17 +176,17 @@ Public Class VatJobsTests
 
             ' Opened again, the return is loaded for editing; reclaiming more than is due makes a refund.
             Dim shown As String = Nothing
-            d.On(Of frmSubmiVAT)(Sub(f)
-                                     shown = f.txtTotalVAT.Text & " " & f.txtNetVAT.Text
-                                     Boxes(f, "1000.50", "20", "1100")
-                                     shown &= " " & f.txtNetVAT.Text & " " & f.lblVatReturn.Visible
-                                 End Sub, "btnSubmit")
+            d.OnShown(Of frmSubmiVAT)(Sub(f)
+                                          shown = f.txtTotalVAT.Text & " " & f.txtNetVAT.Text
+                                          Boxes(f, "1000.50", "20", "1100")
+                                          shown &= " " & f.txtNetVAT.Text & " " & f.lblVatReturn.Visible
+                                      End Sub, "btnSubmit")
             frm.btnSubmit.PerformClick()
             Assert.Equal("1020.5 720.5 79.50 True", shown)
             Assert.Equal({"1|1000.5|20|1020.5|1100|79.5|5000|1500|0|100|0|0"}, Rows(sql))
 
             Dim history As String() = Nothing
-            d.On(Of frmSubmitVATAudit)(Sub(f) history = Enumerable.Range(0, f.gvVATReturn.RowCount).Select(Function(i) $"{f.gvVATReturn.GetRowCellValue(i, "cTransactionType")} {f.gvVATReturn.GetRowCellValue(i, "fInputVATReclaimed")}").ToArray(), "btnExit")
+            d.OnShown(Of frmSubmitVATAudit)(Sub(f) history = Enumerable.Range(0, f.gvVATReturn.RowCount).Select(Function(i) $"{f.gvVATReturn.GetRowCellValue(i, "cTransactionType")} {f.gvVATReturn.GetRowCellValue(i, "fInputVATReclaimed")}").ToArray(), "btnExit")
             frm.btnHistory.PerformClick()
             Assert.Equal({"Update 1100", "Insert 300"}, history)
         End Using
@@ -270,7 +194,7 @@ Public Class VatJobsTests
 
     <Fact>
     Public Sub VatReturnTotalsAreComputedAndTheBoxesChecked()
-        Using d As New VatDialogs
+        Using d As New MessageBoxCloser
             Dim ids = Companies("Alpha")
             Dim s As New clsManageVATSchedule
             s.InsertUpdateVATSchedules(0, "Past", ids(0), #1/1/2023#, #3/31/2023#, #5/7/2023#, "")
@@ -305,9 +229,9 @@ Public Class VatJobsTests
 
     <Fact>
     Public Sub VatSubmissionReportWithNothingSubmittedListsExportsAndPreviews()
-        Using d As New VatDialogs
+        Using d As New MessageBoxCloser
             Companies("Alpha")
-            Dim frm = Open(Of rptSubmitedVat)("VAT Returns Submission Report")
+            Dim frm = OpenScreen(Of rptSubmitedVat)("VAT Returns Submission Report")
             Assert.Equal(0, frm.gvVAT.RowCount)
             Dim xls = Export(d, frm.BarExportExcel, "submitted.xls")
             Assert.Contains("<Data ss:Type=""String"">Schedule Title</Data>", xls)
@@ -318,7 +242,7 @@ Public Class VatJobsTests
 
     <Fact>
     Public Sub VatOverdueReportNeedsADueDateListsExportsAndPreviews()
-        Using d As New VatDialogs
+        Using d As New MessageBoxCloser
             Dim ids = Companies("Alpha")
             Dim s As New clsManageVATSchedule
             s.InsertUpdateVATSchedules(0, "Alpha Q1", ids(0), #1/1/2023#, #3/31/2023#, #5/7/2023#, "")
@@ -327,7 +251,7 @@ Public Class VatJobsTests
             ' Q2's return has been filed (processed).
             Call New clsSubmitVatReturn().InsertVATReturn(2, True, 1, 0, 1, 0, 1, 1, 0, 0, 0, 0)
             TestData.Query("update TrnVatReturns set bIsProcessed = 1")
-            Dim frm = Open(Of rptVATOverDue)("VAT Returns Overdue Report")
+            Dim frm = OpenScreen(Of rptVATOverDue)("VAT Returns Overdue Report")
             frm.dteDuedate.EditValue = Nothing
             frm.btnFind.PerformClick()
             Assert.Equal("Please select due date.", d.Last)
@@ -344,12 +268,12 @@ Public Class VatJobsTests
 
     <Fact>
     Public Sub EcSalesSubmissionReportListsExportsAndPreviews()
-        Using d As New VatDialogs
+        Using d As New MessageBoxCloser
             Dim ids = Companies("Alpha")
             Call New clsManageECSchedule().InsertUpdateECSchedules(0, "Alpha EC Q1", ids(0), #1/1/2023#, #3/31/2023#, #4/30/2023#, "")
             ' The list as filed: its sales processed and the gateway's response stored.
             TestData.Query("insert into TrnECSales (FK_ECScheduleID, bIsProcessed) values (1, 1); insert into TrnECSalesSubmitted (FK_ECSalesID, cCorrelationID, cStatus) values (1, 'C0RR', 'response')")
-            Dim frm = Open(Of rptSubmittedECSalesList)("EC Sales Submission Report")
+            Dim frm = OpenScreen(Of rptSubmittedECSalesList)("EC Sales Submission Report")
             Assert.Equal(1, frm.gvEC.RowCount)
             Dim pdf = Export(d, frm.BarExportPDF, "ec.pdf")
             Assert.StartsWith("%PDF", pdf)
