@@ -60,6 +60,10 @@ Public Class MessageBoxCloser
 
     Public Sub Dispose() Implements IDisposable.Dispose
         timerClose.Stop()
+        ' Finalizes what the test left (fonts among them) while nothing draws: Mono's libgdiplus can
+        ' abort when a font is finalized during drawing.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         If failure IsNot Nothing Then Throw failure
         Assert.Empty(acts)
     End Sub
