@@ -69,8 +69,8 @@ Public Class clsVatSubReportViewer
         Try
 
             Dim strPeriod As String = ""
-            ' An end date in March 2024 gives "4-24".
-            strPeriod = "" & dtDate.Month + 1 & "-" & dtDate.Year.ToString.Substring(2, 2)
+            ' An end date in March 2024 gives "3-24".
+            strPeriod = "" & dtDate.Month & "-" & dtDate.Year.ToString.Substring(2, 2)
             Return strPeriod
         Catch ex As Exception
             Throw ex

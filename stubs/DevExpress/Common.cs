@@ -128,15 +128,16 @@ namespace DevExpress.Utils
         /// <summary>
         /// Shows the pages in a PrintPreviewDialog; where no printer is set up (Mono without one cannot run a
         /// print preview) the same pages are drawn on A4 bitmaps (1 px = 1/100 inch) and shown in a plain window.
+        /// The window's Tag holds what it previews (source).
         /// </summary>
-        internal static void Preview(string title, Margins margins, Func<Graphics, Rectangle, int, bool> page)
+        internal static void Preview(string title, Margins margins, Func<Graphics, Rectangle, int, bool> page, object source = null)
         {
             bool printer;
             try { printer = new PrinterSettings().IsValid; } catch (Exception) { printer = false; }
             if (printer)
             {
                 using (var doc = Document(title, page))
-                using (var dlg = new PrintPreviewDialog { Document = doc, Text = title, Width = 900, Height = 700 })
+                using (var dlg = new PrintPreviewDialog { Document = doc, Text = title, Width = 900, Height = 700, Tag = source })
                 {
                     if (margins != null) doc.DefaultPageSettings.Margins = margins;
                     dlg.ShowDialog();
@@ -156,7 +157,7 @@ namespace DevExpress.Utils
                 }
                 pages.Add(bmp);
             }
-            using (var f = new Form { Text = title, Width = 900, Height = 700, StartPosition = FormStartPosition.CenterScreen })
+            using (var f = new Form { Text = title, Width = 900, Height = 700, StartPosition = FormStartPosition.CenterScreen, Tag = source })
             {
                 var list = new FlowLayoutPanel { Dock = DockStyle.Fill, AutoScroll = true, FlowDirection = FlowDirection.TopDown, WrapContents = false, BackColor = Color.Gray };
                 foreach (var p in pages) list.Controls.Add(new PictureBox { Image = p, SizeMode = PictureBoxSizeMode.AutoSize, Margin = new Padding(10) });

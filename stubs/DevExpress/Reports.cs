@@ -100,7 +100,7 @@ namespace DevExpress.XtraReports.UI
                     if (band.GetType() == kind && band.Visible) { band.Draw(g, b.Left, y); y += band.HeightF; }
         }
 
-        public void ShowPreviewDialog() => PagePrinter.Preview(Name ?? GetType().Name, Margins, (g, b, n) => { Page(g, b); return false; });
+        public void ShowPreviewDialog() => PagePrinter.Preview(Name ?? GetType().Name, Margins, (g, b, n) => { Page(g, b); return false; }, this);
 
         public void ShowPreview() => ShowPreviewDialog();
     }

@@ -103,6 +103,7 @@ Public Class GatewayTests
             Assert.Equal("Do you want to submit VAT details for selected record ?", answerer.Messages(0))
             Assert.StartsWith("Success: VAT Accepted by HMRC gateway." & vbCrLf & "Total VAT : 600.00" & vbCrLf & "VAT return for period 2024-03 received on ", answerer.Messages(1))
             Assert.Equal({"Do you want to print report?", "Form xtraRptVatSubmission"}, answerer.Messages.Skip(2))
+            Assert.Equal("3-24", answerer.Seen.Select(Function(f) f.Tag).OfType(Of xtraRptVatSubmission).Single().lblPeriod.Text)
             Assert.Equal(0, frm.gvVAT.RowCount)
             frm.btnActionHistory.PerformClick()
             history = answerer.Seen.OfType(Of frmActionHistory).Single().grdActionHistory.DataSource
