@@ -1,6 +1,6 @@
 // Stands in for the EU VIES VAT number check service (checkVatService, SOAP 1.1, namespace
-// urn:ec.europa.eu:taxud:vies:services:checkVat:types): answers checkVat and checkVatApprox
-// on 127.0.0.1:<port> from its own register file. Usage: VIES.exe <port> [register file]
+// urn:ec.europa.eu:taxud:vies:services:checkVat:types): answers checkVat on 127.0.0.1:<port>
+// from its own register file. Usage: VIES.exe <port> [register file]
 using System;
 using System.Collections.Generic;
 using System.IO;
@@ -14,7 +14,6 @@ static class Program
 {
     const string Soap = "http://schemas.xmlsoap.org/soap/envelope/", Ns = "urn:ec.europa.eu:taxud:vies:services:checkVat:types";
     static readonly Dictionary<string, string[]> Register = new Dictionary<string, string[]>();
-    static int requests;
 
     static void Main(string[] args)
     {
@@ -50,7 +49,7 @@ static class Program
         ns.AddNamespace("s", Soap);
         ns.AddNamespace("v", Ns);
         var op = doc.SelectSingleNode("/s:Envelope/s:Body/v:*", ns);
-        if (op == null || op.LocalName != "checkVat" && op.LocalName != "checkVatApprox") throw new XmlException("No checkVat or checkVatApprox request in the SOAP body");
+        if (op == null || op.LocalName != "checkVat") throw new XmlException("No checkVat request in the SOAP body");
         Func<string, string> get = n => (op.SelectSingleNode("v:" + n, ns)?.InnerText ?? "").Trim();
         string cc = get("countryCode"), number = get("vatNumber");
         if (!Regex.IsMatch(cc, "^[A-Z]{2}$") || !Regex.IsMatch(number, @"^[0-9A-Za-z+*.]{2,12}$")) throw new Exception("INVALID_INPUT");
@@ -61,29 +60,13 @@ static class Program
         {
             w.WriteStartElement("soap", "Envelope", Soap);
             w.WriteStartElement("Body", Soap);
-            w.WriteStartElement(op.LocalName + "Response", Ns);
+            w.WriteStartElement("checkVatResponse", Ns);
             w.WriteElementString("countryCode", Ns, cc);
             w.WriteElementString("vatNumber", Ns, number);
             w.WriteElementString("requestDate", Ns, DateTime.Now.ToString("yyyy-MM-ddzzz"));
             w.WriteElementString("valid", Ns, valid ? "true" : "false");
-            if (op.LocalName == "checkVat")
-            {
-                w.WriteElementString("name", Ns, valid ? t[2] : "---");
-                w.WriteElementString("address", Ns, valid ? t[3] + "\n" + t[4] + " " + t[5] : "---");
-            }
-            else if (valid)
-            {
-                w.WriteElementString("traderName", Ns, t[2]);
-                w.WriteElementString("traderAddress", Ns, t[3] + "\n" + t[4] + " " + t[5]);
-                // 1 = matches the register, 2 = does not, 3 = not given (the register keeps no company type)
-                foreach (var n in new[] { "traderName", "traderCompanyType", "traderStreet", "traderPostcode", "traderCity" })
-                {
-                    var i = Array.IndexOf(new[] { "", "", "traderName", "traderStreet", "traderPostcode", "traderCity" }, n);
-                    w.WriteElementString(n + "Match", Ns, get(n) == "" || i < 0 ? "3" : string.Equals(get(n), t[i], StringComparison.OrdinalIgnoreCase) ? "1" : "2");
-                }
-            }
-            if (op.LocalName == "checkVatApprox" && get("requesterCountryCode") != "" && get("requesterVatNumber") != "")
-                w.WriteElementString("requestIdentifier", Ns, "WAPI" + (++requests).ToString("D10"));
+            w.WriteElementString("name", Ns, valid ? t[2] : "---");
+            w.WriteElementString("address", Ns, valid ? t[3] + "\n" + t[4] + " " + t[5] : "---");
         }
         return sb.ToString();
     }
