@@ -32,7 +32,7 @@ namespace winDebit
 
         private void btnOk_Click(object sender, EventArgs e)
         {
-            if (IsInteger(txtPort.Text) == false || txtPort.Text.Trim()=="")
+            if (IsInteger(txtPort.Text) == false || txtPort.Text.Trim()=="" || Convert.ToInt32(txtPort.Text) < IPEndPoint.MinPort || Convert.ToInt32(txtPort.Text) > IPEndPoint.MaxPort)
             {
                 MessageBox.Show("Port is not valid", "Proxy Settings", MessageBoxButtons.OK, MessageBoxIcon.Error);
             }
