@@ -49,7 +49,7 @@ namespace winDebit
                     else
                     {
                         NetworkCredential oCredential = new NetworkCredential(txtUserName.Text, txtPassword.Text);
-                        proxy.Credentials = (ICredentials)oCredential;
+                        proxy.Credentials = oCredential;
                     }
                     this.Close();
                 }
