@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 10, 12, 16 and 19 on the sample Pastel Evolution company (stubs/SqlServer/EvolutionSample.sql, whose
+''' Adding, linking, VAT return import and EC Sales List import on the sample Pastel Evolution company (stubs/SqlServer/EvolutionSample.sql, whose
 ''' header gives the expected figures), read through the SQL Server and SMO stand-ins.
 ''' </summary>
 Public Class EvolutionTests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 9, 12, 16 and 19 on the sample Pastel Partner company (stubs/Pervasive/make-sample-company.sh;
+''' Adding, linking, VAT return import and EC Sales List import on the sample Pastel Partner company (stubs/Pervasive/make-sample-company.sh;
 ''' expected figures in stubs/Pervasive/sample/README.md).
 ''' </summary>
 Public Class PartnerTests
