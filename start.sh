@@ -3,7 +3,7 @@
 # the program's config pointed at them, then the program under Mono. Build first.
 set -euo pipefail
 cd "$(dirname "$0")"
-out=002_VATFiler/src/bin/Debug/net48
+out=VATFiler/bin/Debug/net48
 mono "$out/CMPlus.exe" /tmp/VATFiler/CM
 mono stubs/HMRCGateway/bin/Debug/net48/HMRCGateway.exe 18080 & gateway=$!
 mono stubs/VIES/bin/Debug/net48/VIES.exe 18741 & vies=$!

@@ -1,5 +1,5 @@
 // Stands in for the registration ActiveX control (AxRegisterControl.AxRegControl, the host of
-// the COM control of 001_RegisterControl). Its sign-in/licence service is not rebuilt: this plain
+// the COM control of RegisterControl). Its sign-in/licence service is not rebuilt: this plain
 // control only says that registration is not available here and never registers anything.
 using System.ComponentModel;
 using System.Drawing;
