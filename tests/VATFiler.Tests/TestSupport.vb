@@ -159,9 +159,9 @@ Public Module TestData
         Return NewestID("MstCompany", "PK_CompanyID")
     End Function
 
-    ''' <summary>Opens a screen as the main window's navigation does; returns the form it shows.</summary>
+    ''' <summary>Clicks the main window's navigation item; returns the form it shows.</summary>
     Public Function OpenScreen(Of T As Form)(link As String) As T
-        CallPrivate(OnlineVATReturn.BIZ.UIHelper.frmMainOnlineVAT, "OpenLink", link)
+        AdminSteps.Open(OnlineVATReturn.BIZ.UIHelper.frmMainOnlineVAT, link)
         Return CType(Find(OnlineVATReturn.BIZ.UIHelper.frmMainOnlineVAT, "panelMain"), Control).Controls.OfType(Of T).Single()
     End Function
 
