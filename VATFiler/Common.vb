@@ -358,6 +358,7 @@ Public Class Common
 
                 End If
             Catch ex1
+                Throw
             End Try
 
             Try
@@ -384,6 +385,7 @@ Public Class Common
 
                 End If
             Catch ex2
+                Throw
             End Try
 
             
@@ -718,11 +720,11 @@ Public Class Common
         sbconfig.Append(vbTab & vbTab & "<basicHttpBinding>" & vbCrLf)
         sbconfig.Append(vbTab & vbTab & vbTab & "<binding name=""checkVatBinding"" />" & vbCrLf)
         sbconfig.Append(vbTab & vbTab & " </basicHttpBinding>" & vbCrLf)
-        sbconfig.Append(vbTab & " </basicHttpBinding>" & vbCrLf)
+        sbconfig.Append(vbTab & " </bindings>" & vbCrLf)
         sbconfig.Append(vbTab & "<client>" & vbCrLf)
         sbconfig.Append(vbTab & "<endpoint address=""http://ec.europa.eu/taxation_customs/vies/services/checkVatService""" & vbCrLf)
         sbconfig.Append(vbTab & "binding=""basicHttpBinding"" bindingConfiguration=""checkVatBinding""" + vbCrLf)
-        sbconfig.Append(vbTab & "contract=""ServiceReference1.checkVatPortType"" name=""checkVatPort"" />""" & vbCrLf)
+        sbconfig.Append(vbTab & "contract=""ServiceReference1.checkVatPortType"" name=""checkVatPort"" />" & vbCrLf)
         sbconfig.Append(vbTab & "</client>" & vbCrLf)
         sbconfig.Append(vbTab & "</system.serviceModel>" & vbCrLf)
         Dim configEntery As String = sbconfig.ToString()
@@ -757,8 +759,8 @@ Public Class Common
             file.Close()
 
             If Not IsSystem Then
-                Dim writeTextFile As New System.IO.StreamWriter(System.Windows.Forms.Application.StartupPath & "\app.config", True)
-                writeTextFile.Write(configEntery)
+                Dim writeTextFile As New System.IO.StreamWriter(System.Windows.Forms.Application.StartupPath & "\app.config", False)
+                writeTextFile.Write(If(strRead, "").Replace("</configuration>", configEntery & "</configuration>"))
                 writeTextFile.Close()
             End If
 
