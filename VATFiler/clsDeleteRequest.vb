@@ -42,9 +42,16 @@ Public Class clsDeleteRequest
 
             'This section writes a file of the full server response
             responseStream = New StreamReader(webResponse.GetResponseStream())
+            Dim strResponse As String
+            Try
+                strResponse = responseStream.ReadToEnd()
+            Finally
+                responseStream.Close()
+                webResponse.Close()
+            End Try
             ' The same document object is reused, so loading the reply discards the request
             ' content.
-            xRequestXMLDoc.LoadXml(responseStream.ReadToEnd())
+            xRequestXMLDoc.LoadXml(strResponse)
             ' Every "Delete" in the path becomes "DeleteResponse", so the reply is saved beside
             ' the request, e.g. "DeleteVAT_X_ddMMyyyy.xml" becomes
             ' "DeleteResponseVAT_X_ddMMyyyy.xml".
@@ -57,7 +64,7 @@ Public Class clsDeleteRequest
         Catch ex As Exception
             ' Errors are matched by message text, so the hints only appear when the message
             ' wording matches these phrases.
-            If ex.Message.Contains("netwok path not fond") Then
+            If ex.Message.Contains("network path was not found") Then
                 Throw New Exception("2:Netwok Path not found.")
             ElseIf ex.Message.Contains("An error occurred while parsing") Then
                 Throw New Exception(ex.Message & vbNewLine & "An error occurred while parsing entities, please check VAT Registration Number and HMRC login name and password.")
