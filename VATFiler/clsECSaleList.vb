@@ -15,6 +15,7 @@ Public Class clsECSaleList
         ' Returns the full path of the written file, "" when a row lacks a VAT number, or Nothing
         ' when an exception was shown in a message box. Callers must tell these three apart.
         Dim strDirectory As String = ""
+        Dim xWriter As XmlTextWriter = Nothing
         Try
             Try
 
@@ -30,7 +31,7 @@ Public Class clsECSaleList
             strfilename = "Submit_" + strfilename + "_" + Now.Date.ToString("ddMMyyyy") + ".XML"
             strfilename = strDirectory & "\" + strfilename
 
-            Dim xWriter As New XmlTextWriter(strfilename, System.Text.Encoding.UTF8)
+            xWriter = New XmlTextWriter(strfilename, System.Text.Encoding.UTF8)
 
             With xWriter
 
@@ -205,7 +206,7 @@ Public Class clsECSaleList
                     ' A single row with a blank or whitespace-only cVatNo stops the whole file.
                     ' The user is told which customer it is, the writer is closed, and "" is
                     ' returned instead of a path.
-                    If dtEC.Rows(i)("cVatNo") <> "" AndAlso dtEC.Rows(i)("cVatNo").ToString.Trim <> String.Empty Then
+                    If dtEC.Rows(i)("cVatNo").ToString <> "" AndAlso dtEC.Rows(i)("cVatNo").ToString.Trim <> String.Empty Then
                         .WriteStartElement("EuropeanSale")
                         .WriteStartElement("VATCore:SubmittersReference")
                         .WriteValue(dtEC.Rows(i)("cSubRef"))
@@ -249,6 +250,7 @@ Public Class clsECSaleList
                 Return strfilename
             End With
         Catch ex As Exception
+            If xWriter IsNot Nothing Then xWriter.Close()
             MsgBox(ex.Message)
         End Try
     End Function
@@ -295,7 +297,10 @@ Public Class clsECSaleList
             responseObject = requestObject.GetResponse()
             Dim streamReader As New System.IO.StreamReader(responseObject.GetResponseStream())
             ' read response text into xmlReturnData
-            xmlDocument.LoadXml(streamReader.ReadToEnd())
+            Dim strResponseXml As String = streamReader.ReadToEnd()
+            streamReader.Close()
+            responseObject.Close()
+            xmlDocument.LoadXml(strResponseXml)
 
             strfilename.Replace("Submit", "Response")
             ' Every "Submit" in the full path is replaced, so ...\EC Sales Files\Submit_Q1_x.XML
@@ -307,7 +312,7 @@ Public Class clsECSaleList
             Return strfilename
         Catch ex As Exception
             ' Branches match the English exception text. Any other wording is rethrown as it is.
-            If ex.Message.Contains("netwok path not fond") Then
+            If ex.Message.Contains("network path was not found") Then
                 Throw New Exception("2:Netwok Path not found.")
             ElseIf ex.Message.Contains("An error occurred while parsing") Then
                 Throw New Exception(ex.Message & vbNewLine & "An error occurred while parsing entities, please check VAT Registration Number and HMRC login name and password.")
@@ -451,7 +456,10 @@ Public Class clsECSaleList
             responseObject = requestObject.GetResponse()
             Dim streamReader As New System.IO.StreamReader(responseObject.GetResponseStream())
             ' read response text into xmlReturnData
-            xmlDocument.LoadXml(streamReader.ReadToEnd())
+            Dim strResponseXml As String = streamReader.ReadToEnd()
+            streamReader.Close()
+            responseObject.Close()
+            xmlDocument.LoadXml(strResponseXml)
             ' Regex.Replace is case-sensitive and replaces every match in the path. So ...\Poll
             ' Files\poll_Q1_x.xml becomes ...\Poll Files\pollResponse_Q1_x.xml: the capitalised
             ' folder name is left alone, but a prefix containing "poll" is rewritten too.
