@@ -224,7 +224,7 @@ Public Class clsEvolution
                     "2 as iIndicator, " & _
                     "0 as bIsValidEntry " & _
                     " FROM _bvARTransactionsFull P left join _bvARAccountsFull AR on P.AccountLink = AR.DCLink " & _
-                    " WHERE (AR.iEUCountryId > 0) AND (P.TxDate>=@StartDate) AND (P.TxDate<@EndDate) AND (P.TrCode in ('CN', 'CRN', 'IN', 'INV', 'IS', 'RC', 'ST')) AND (AR.cEUCountryCode NOT IN ('GB')) "
+                    " WHERE (AR.iEUCountryId > 0) AND (P.TxDate>=@StartDate) AND (P.TxDate<=@EndDate) AND (P.TrCode in ('CN', 'CRN', 'IN', 'INV', 'IS', 'RC', 'ST')) AND (AR.cEUCountryCode NOT IN ('GB')) "
 
             cmdSelect.CommandText = strSQL
             AddParameter(cmdSelect, "@StartDate", _ScheduleStartdate)

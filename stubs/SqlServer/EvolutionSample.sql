@@ -7,7 +7,7 @@
 --   by GL account (debit - credit): 2200 VAT Output -1000.00, 2201 VAT Input 322.00, 4000 Sales UK -5000.00,
 --     4100 Sales EC -8751.49, 5000 Purchases UK 1610.00, 5100 Purchases EC 2000.00, 2100 Creditors -3632.00, 2300 0.
 --   by tax code (ExclAmount / TaxAmount): S -5000 / -1000, I 1610 / 322, E -8751.49 / 0, A 2000 / 0, Z no row (0).
---   EC sales (TxDate < end date, so 31 March is left out): C002 DE 5000, C002 DE -500, C003 FR 3250.
+--   EC sales (31 March, the end date, is in): C002 DE 5000, C002 DE -500, C003 FR 3250, C003 FR 1000.
 CREATE TABLE Entities (Name TEXT);
 CREATE TABLE Accounts (AccountLink INTEGER PRIMARY KEY, Master_Sub_Account TEXT, Account TEXT, Account_Type TEXT);
 CREATE TABLE TaxRate (idTaxRate INTEGER PRIMARY KEY, Code TEXT, Description TEXT, TaxRate REAL);

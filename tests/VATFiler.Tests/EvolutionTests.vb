@@ -135,8 +135,8 @@ Public Class EvolutionTests
             Dim frm As New frmECSalesList With {.ECScheduleID = 1, .IsNew = True, .IsLinkedToSageCompany = True, .VATCompanyID = 1}
             frm.Show()
             frm.rdbImport.Checked = True
-            ' One line a transaction, pence dropped; GB, the receipt and 31 March (TxDate < end date) are left out.
-            Assert.Equal({"C002 DE 123456789 5000", "C003 FR 12345678901 3250", "C002 DE 123456789 -500"},
+            ' One line a transaction, pence dropped; GB and the receipt are left out, 31 March (the end date) is in.
+            Assert.Equal({"C002 DE 123456789 5000", "C003 FR 12345678901 3250", "C002 DE 123456789 -500", "C003 FR 12345678901 1000"},
                          CType(frm.grdECSales.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r("CustomerCode"), r("CountryCode"), r("VatReg"), r("TotalSale"))))
         End Using
     End Sub
