@@ -298,7 +298,7 @@ Public Class clsFileHMRCVAT
                     End If
                 Next
                 If intCountError > 0 Then
-                    strErrorName = "Error" & "1"
+                    strErrorName = "Error" & If(intCountError = 1, "0", "1")
                 End If
                 If ds.Tables(strErrorName) Is Nothing Then
                     If Not ds.Tables("PaymentNotification") Is Nothing Then
@@ -338,7 +338,7 @@ Public Class clsFileHMRCVAT
                     sb.Append(vbCrLf & "Error Number : " & ds.Tables(strErrorName).Rows(0)("Number"))
                     sb.Append(vbCrLf & "Error Type : " & ds.Tables(strErrorName).Rows(0)("Type"))
                     sb.Append(vbCrLf & "Error Text : " & ds.Tables(strErrorName).Rows(0)("Text"))
-                    If Not ds.Tables(strErrorName).Rows(0)("Location") Is Nothing Then
+                    If ds.Tables(strErrorName).Columns.Contains("Location") AndAlso Not ds.Tables(strErrorName).Rows(0)("Location") Is Nothing Then
                         sb.Append(vbCrLf & "Error Text : " & ds.Tables(strErrorName).Rows(0)("Location"))
                     End If
 
@@ -443,7 +443,7 @@ Public Class clsFileHMRCVAT
                 End If
             Next
             If intCountError > 0 Then
-                strErrorName = "Error" & "1"
+                strErrorName = "Error" & If(intCountError = 1, "0", "1")
             End If
 
             If ds.Tables(strErrorName) Is Nothing Then
