@@ -633,6 +633,9 @@ Public Class clsManageCompany
 
 
             dtLinkings = DataAccessLayer.GetTable(objComand, common._sqliteProviderName)
+            If DataAccessLayer.ErrorMessage <> String.Empty Then
+                Throw New Exception(DataAccessLayer.ErrorMessage)
+            End If
 
             Return dtLinkings
 
