@@ -125,7 +125,7 @@ Public Class clsManageECSalesList : Implements IDisposable
             End If
 
             Dim strQuery As String = String.Empty
-            Dim intIsManualEntry As Integer = 0
+            Dim intIsManualEntry As Integer = If(isManualEntry, 1, 0)
             Dim strSubRef As String = String.Empty
 
             ' An empty dt inserts nothing and returns True.
@@ -241,9 +241,9 @@ Public Class clsManageECSalesList : Implements IDisposable
                     ' The UPDATE leaves FK_ECScheduleID, bIsManual, bIsProcessed and cCustomerName
                     ' as they are. The row key is taken from the row's text after Trim.
                     strQuery = "UPDATE TrnECSales set cVatNo= @VatNo, iIndicator = @Indicator , cCountryCode = @CountryCode, fTotalSales = @TotalSale, cSubRef = @SubRef  , bIsValidEntry = @IsValidEntry WHERE PK_ECSalesID = " + dt.Rows(introw).Item("PK_ECSalesID").ToString.Trim
-                    ' Stored rows take cSubRef from CustomerDesc with no row suffix, unlike the
-                    ' insert branches above.
-                    strSubRef = dt.Rows(introw).Item("CustomerDesc").ToString
+                    ' Stored rows keep the cSubRef they were saved with, read back as
+                    ' CustomerCode.
+                    strSubRef = dt.Rows(introw).Item("CustomerCode").ToString
                 End If
 
                 Dim objDbCommand As DbCommand = DataAccessLayer.GetCommand(_sqliteProviderName)
@@ -469,9 +469,9 @@ Public Class clsManageECSalesList : Implements IDisposable
 
 
                 ' The poll reply is judged by its second Error table. When the reply holds exactly
-                ' one Error table there is no Error1, and the reply is read as a normal
-                ' acknowledgement or response.
+                ' one Error table, that table is used.
                 If intErrorTables > 0 Then strErrorTable = "Error1"
+                If intErrorTables = 1 Then strErrorTable = "Error0"
                 If Not IsNothing(dsResult.Tables(strErrorTable)) Then
                     voResult.Append("RaisedBy : " & dsResult.Tables(strErrorTable).Rows(0).Item("RaisedBy"))
                     voResult.Append(vbCrLf & "Error Number : " & dsResult.Tables(strErrorTable).Rows(0).Item("Number"))
@@ -787,7 +787,7 @@ Public Class clsManageECSalesList : Implements IDisposable
 
             strQuery = "INSERT INTO TrnECSalesSubmitted (FK_ECSalesID,cCorrelationID,cStatus,LastModifiedDate,cVatXML,fVATTax,cMessage,cSubmitXML ) VALUES (" _
                         + CStr(intECSalesID) + " , @CorrelationID,@Status,DATETIME('NOW','localtime') ,@XML, " _
-                        + CStr(VATTax) + ", @Message,@SubmitXML )"
+                        + VATTax.ToString(System.Globalization.CultureInfo.InvariantCulture) + ", @Message,@SubmitXML )"
 
             objDbCommand.CommandText = strQuery
             objDbCommand.CommandTimeout = 0

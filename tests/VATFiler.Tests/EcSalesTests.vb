@@ -83,7 +83,12 @@ Public Class EcSalesTests
             Assert.Equal("VAT numbers are invalid for following Customers." & vbCrLf & "Lac Services : 12345678901", closer.Messages(closer.Messages.Count - 2))
             Assert.Equal("Record saved successfully.", closer.Last)
             Dim saved = TestData.Query("select cCustomerName, cCountryCode, cVatNo, fTotalSales, iIndicator, bIsValidEntry, bIsManual, cSubRef from TrnECSales order by PK_ECSalesID")
-            Assert.Equal({"Nordwind|DE|811907980|1500|0|0|0|Nordwind0", "Lac Services|FR|12345678901|2300|3|1|0|Lac Services1"}, saved.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)))
+            Assert.Equal({"Nordwind|DE|811907980|1500|0|0|1|Nordwind0", "Lac Services|FR|12345678901|2300|3|1|1|Lac Services1"}, saved.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)))
+            ' Saved again, the lines keep their references.
+            closer.OnShown(Of frmECSalesList)(Sub(frm) Save(frm), "btnExit")
+            manage.btnAddEC.PerformClick()
+            Assert.Equal("Record updated successfully.", closer.Last)
+            Assert.Equal({"Nordwind0", "Lac Services1"}, TestData.Query("select cSubRef from TrnECSales order by PK_ECSalesID").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
         End Using
     End Sub
 
