@@ -109,7 +109,7 @@ Public Class clsManageEvolutionCompany
             cmdEvolutiondatabase.CommandTimeout = 0
             cmdEvolutiondatabase.CommandType = CommandType.Text
 
-            strCompanyName = ExecuteScalar(cmdEvolutiondatabase, _sqlProviderName).ToString()
+            strCompanyName = Convert.ToString(ExecuteScalar(cmdEvolutiondatabase, _sqlProviderName))
 
             If ErrorMessage <> String.Empty Then Throw New Exception(ErrorMessage)
             Return strCompanyName
