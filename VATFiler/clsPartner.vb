@@ -70,15 +70,14 @@ Public Class clsPartner
         Try
             cmd.Connection = cn
             cn.Open()
-            cmd.CommandText = " select Round(ISNULL(Amount,0) - ISNULL(taxAmt,0) , 2) as Balance " _
+            cmd.CommandText = " select Round(ISNULL(SUM(ISNULL(Amount,0) - ISNULL(taxAmt,0)),0) , 2) as Balance " _
                                         & " from LedgerTransactions " _
                                         & " where accNumber = '" + Replace(strGLaccount, "'", "''") + "' and  Ddate Between  '" + Replace(strStartdate, "'", "''") + "' and '" + Replace(strEnddate, "'", "''") + "' "
             cmd.CommandTimeout = 0
             cmd.CommandType = System.Data.CommandType.Text
             cmd.Connection = cn
 
-            ' ExecuteScalar returns the first row only. With no rows it returns Nothing, which
-            ' CType turns into 0.
+            ' ExecuteScalar returns the summed balance. With no rows ISNULL makes it 0.
             Dim result As Decimal = CType(cmd.ExecuteScalar(), Decimal)
             Return result
 
@@ -130,9 +129,9 @@ Public Class clsPartner
 
                     If result > 0 Then
                         result = 0
-                        ' Credit net amounts are negated and other rows add their gross CurrAmt. A
-                        ' credit with net -100 and a debit with CurrAmt 30 give 100 + 30 = 130.
-                        cmd.CommandText = "select Round(ISNULL(SUM(case when ( GDC ='C' ) then (0-(CurrAmt-ThisCurrTaxAmount)) else (CurrAmt) end),0),2) " _
+                        ' Credit net amounts are negated and other rows add their net amount. A
+                        ' credit with net -100 and a debit with net 30 give 100 + 30 = 130.
+                        cmd.CommandText = "select Round(ISNULL(SUM(case when ( GDC ='C' ) then (0-(CurrAmt-ThisCurrTaxAmount)) else (CurrAmt-ThisCurrTaxAmount) end),0),2) " _
                         & "from LedgerTransactions  " _
                         & " where ( " + strQuery + " ) AND PPeriod in (" + GetPeriod(_connectionString, strStartdate, strEnddate) + ")"
                         cmd.CommandTimeout = 0
@@ -593,10 +592,12 @@ Public Class clsPartner
             Dim num As Long = info.Length
             fs = New System.IO.FileStream(FileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
 
-            Dim br As New IO.BinaryReader(fs)
+            Using fs
+                Dim br As New IO.BinaryReader(fs)
 
-            'reading the whole file into a byte array
-            buff = br.ReadBytes(num)
+                'reading the whole file into a byte array
+                buff = br.ReadBytes(num)
+            End Using
 
             Return buff
         Catch ex As Exception
