@@ -37,7 +37,11 @@ Public Class frmActionHistory
         Me.Close()
     End Sub
     Private Sub BarbtnRefresh_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarbtnRefresh.ItemClick
-        LoadData()
+        Try
+            LoadData()
+        Catch ex As Exception
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, _applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
     End Sub
     Private Sub BarbtnViewXML_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarbtnViewXML.ItemClick
         Try
@@ -60,6 +64,9 @@ Public Class frmActionHistory
                             ' rows sharing both write to the same temp file, and File.Create
                             ' replaces what an earlier view left there.
                             sFileName = gvActionHistory.GetRowCellValue(gvActionHistory.FocusedRowHandle, "cAgentCompanyName") & "-" & gvActionHistory.GetRowCellValue(gvActionHistory.FocusedRowHandle, "cScheduleTitle") & ".xml"
+                            For Each cInvalid As Char In IO.Path.GetInvalidFileNameChars()
+                                sFileName = sFileName.Replace(cInvalid, "_"c)
+                            Next
                             ' A zero-length array does nothing and shows no message.
                             If bXML.Length > 0 Then
                                 fsXML = File.Create(IO.Path.GetTempPath() & "\" & sFileName, bXML.Length, FileOptions.None)
@@ -118,6 +125,8 @@ Public Class frmActionHistory
             End If
         Catch ex As Exception
             DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, _applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
 
@@ -134,6 +143,8 @@ Public Class frmActionHistory
             End If
         Catch ex As Exception
             DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, _applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
 
@@ -150,6 +161,8 @@ Public Class frmActionHistory
             End If
         Catch ex As Exception
             DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, _applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
 
