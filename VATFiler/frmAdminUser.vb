@@ -54,7 +54,7 @@ Public Class frmAdminUser
             Return False
         End If
 
-        If txtPassword.Text = Nothing Or txtPassword.Text = String.Empty Then
+        If txtPassword.Text = Nothing Or txtPassword.Text.Trim = String.Empty Then
             XtraMessageBox.Show("Password should not be blank." & Environment.NewLine & "Please specify password.", Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             txtPassword.Focus()
             Return False

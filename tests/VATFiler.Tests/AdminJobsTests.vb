@@ -106,6 +106,10 @@ Public Class AdminJobsTests
         Using driver As New MessageBoxCloser
             Dim frm As New frmAdminUser
             frm.Show()
+            frm.txtPassword.Text = "   "
+            frm.txtConfirmPassword.Text = "   "
+            frm.btnSave.PerformClick()
+            Assert.StartsWith("Password should not be blank.", driver.Last)
             frm.txtPassword.Text = "secret"
             frm.txtConfirmPassword.Text = "other"
             frm.btnSave.PerformClick()
