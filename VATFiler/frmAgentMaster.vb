@@ -130,10 +130,10 @@ Public Class frmAgentMaster
             'Checks whatter it is new user or not.
             If IsNewAgent Then
                 SaveData(True)
-                _SavedFlag = True
+                _SavedFlag = Not _isKeyPress
             Else
                 SaveData(False)
-                _SavedFlag = True
+                _SavedFlag = Not _isKeyPress
             End If
         End If
     End Sub
@@ -182,8 +182,8 @@ Public Class frmAgentMaster
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub LoadAllCountries()
-        ' Items are cleared and added only after the loop ends. Any exception, including one from
-        ' new RegionInfo, leaves the combo's list as it was.
+        ' Items are cleared and added only after the loop ends. A culture whose RegionInfo cannot
+        ' be built from its LCID is skipped. Any other exception leaves the combo's list as it was.
         Try
             'First we create a new dictionary to store region infos. We do this in order
             'to avoid duplicated entries in case there are "CultureInfo"s that only differ
@@ -203,7 +203,12 @@ Public Class frmAgentMaster
             For Each ci As CultureInfo In CultureInfo.GetCultures(CultureTypes.SpecificCultures Or CultureTypes.InstalledWin32Cultures)
                 'Creating the RegionInfo object using the region ID for the 
                 'current specific culture.
-                Dim ri As New RegionInfo(ci.LCID)
+                Dim ri As RegionInfo
+                Try
+                    ri = New RegionInfo(ci.LCID)
+                Catch ex As ArgumentException
+                    Continue For
+                End Try
                 ' StringDictionary keys are case-insensitive, so names differing only in case
                 ' count as the same region.
                 If Not dicRegionInfo.ContainsKey(ri.EnglishName) Then
