@@ -72,10 +72,11 @@ Public Class frmAssignCompanyToAgentMaster
             ' cancel does not mark the form as changed.
             blnIsCancelled = True
             Call LoadData()
-            blnIsCancelled = False
 
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message, _applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            blnIsCancelled = False
         End Try
     End Sub
 
@@ -93,7 +94,9 @@ Public Class frmAssignCompanyToAgentMaster
                 End If
             End If
 
-            objAgentCompany.Dispose()
+            If Not e.Cancel Then
+                objAgentCompany.Dispose()
+            End If
 
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message, _applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
