@@ -118,6 +118,8 @@ Public Class frmCompanyAudit
             End If
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message, Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            objSaveFileDialodGlobal.Dispose()
         End Try
     End Sub
 
@@ -136,6 +138,8 @@ Public Class frmCompanyAudit
 
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message, Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            objSaveFileDialodGlobal.Dispose()
         End Try
     End Sub
 
@@ -154,6 +158,8 @@ Public Class frmCompanyAudit
 
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message, Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            objSaveFileDialodGlobal.Dispose()
         End Try
     End Sub
 #End Region
