@@ -140,7 +140,7 @@ Public Class frmCompanyMaster
                 arrParamList.Add(0)
             End If
             arrParamList.Add(txtVatRegNo.Text.Trim)
-            If txtEcUserName.Text <> String.Empty Or txtEcUserName.Text <> "" Then
+            If txtEcUserName.Text.Trim <> String.Empty Or txtEcUserName.Text.Trim <> "" Then
                 arrParamList.Add(txtEcUserName.Text.Trim)
                 arrParamList.Add(txtEcPassword.Text.Trim)
                 arrParamList.Add(txtEcBranchNo.Text.Trim)
@@ -222,8 +222,8 @@ Public Class frmCompanyMaster
                 ElseIf txtSubmitterName.Text.Trim = String.Empty Or txtSubmitterName.Text.Trim = "" Then
                     XtraMessageBox.Show("Please enter Submitter's Contact name for HMRC EC Sales login.", _applicationName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     tabCompany.SelectedTabPage = pageHMRC
-                    txtEcUserName.Select()
-                    txtEcUserName.Focus()
+                    txtSubmitterName.Select()
+                    txtSubmitterName.Focus()
                     Return False
                 ElseIf txtEcPostCode.Text.Trim = String.Empty Or txtEcPostCode.Text.Trim = "" Then
                     XtraMessageBox.Show("Please enter Post code for HMRC EC Sales login.", _applicationName, MessageBoxButtons.OK, MessageBoxIcon.Information)
