@@ -17,9 +17,9 @@ Public Class frmDataLocation
 
     Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
         Dim strPath As String = txtDataSource.Text.Trim
-        ' The dialog result is not checked. SelectedPath keeps its earlier value on cancel, and
-        ' this dialog instance is shared with the XML Browse button.
-        FolderBrowserDialog1.ShowDialog()
+        ' SelectedPath keeps its earlier value on cancel, and this dialog instance is shared
+        ' with the XML Browse button, so a cancel leaves everything as it was.
+        If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Return
         If FolderBrowserDialog1.SelectedPath = String.Empty Then
             txtDataSource.Text = strPath
             ' The move source is the text box value at the time of browsing, so a manual edit
@@ -28,7 +28,7 @@ Public Class frmDataLocation
             NewVATDBPath = strPath
         Else
             txtDataSource.Text = FolderBrowserDialog1.SelectedPath
-            OldVATDBPath = strPath
+            If OldVATDBPath = String.Empty Then OldVATDBPath = strPath
             NewVATDBPath = txtDataSource.Text.Trim
         End If
     End Sub
@@ -66,9 +66,9 @@ Public Class frmDataLocation
                 Else
                     'Set datasource path
                     SetDataSourcePath()
-                    ' NewVATDBPath is only set by Browse, so a typed path becomes the move target
+                    ' The text box value wins over the last Browse, so a typed path becomes the move target
                     ' here. OldVATDBPath then comes from the form load or the last Browse.
-                    If NewVATDBPath = String.Empty Then
+                    If NewVATDBPath <> txtDataSource.Text.Trim() Then
                         NewVATDBPath = txtDataSource.Text.Trim()
                     End If
                     'Copy database file from current location to new location
@@ -96,7 +96,7 @@ Public Class frmDataLocation
     ''' </summary>
     Function CheckWebService(ByVal URL As String) As Boolean
         Dim isValid As Boolean = False
-        Dim ws As WebClient
+        Dim ws As WebClient = Nothing
         Dim buffer As Byte()
         Dim content As String
 
@@ -110,6 +110,8 @@ Public Class frmDataLocation
             Return isValid
         Catch ex As Exception
             Return isValid
+        Finally
+            If ws IsNot Nothing Then ws.Dispose()
         End Try
 
     End Function
@@ -297,8 +299,8 @@ Public Class frmDataLocation
     Private Sub SaveVATDBPath_XMLFilePath_And_SQLiteConnectionString_In_WindowsRegistry(ByVal pVATDBPath As String, ByVal pXMLPath As String)
         Try
             ' This demand covers code access security only. Writing under HKEY_LOCAL_MACHINE still
-            ' needs Windows rights, and a failure is shown here without being passed on, so the
-            ' save carries on.
+            ' needs Windows rights, and a failure is passed on to the caller, which shows it and
+            ' stops the save.
             Dim regPermission As New RegistryPermission(RegistryPermissionAccess.Read, "HKEY_LOCAL_MACHINE\\SOFTWARE\\")
             regPermission.AddPathList(RegistryPermissionAccess.AllAccess, "HKEY_LOCAL_MACHINE\\SOFTWARE\\")
             regPermission.Demand()
@@ -307,11 +309,13 @@ Public Class frmDataLocation
             Dim _keyVATDBPath As RegistryKey = Registry.LocalMachine.CreateSubKey("SOFTWARE\\LanviRia\\VATDBPath")
             If Not _keyVATDBPath Is Nothing Then
                 _keyVATDBPath.SetValue("VATDBPath", pVATDBPath)
+                _keyVATDBPath.Close()
             End If
 
             Dim _keyXMLPath As RegistryKey = Registry.LocalMachine.CreateSubKey("SOFTWARE\\LanviRia\\XMLPath")
             If Not _keyXMLPath Is Nothing Then
                 _keyXMLPath.SetValue("XMLPath", pXMLPath)
+                _keyXMLPath.Close()
             End If
 
             ' Built the same way as in SetDataSourcePath, so the registry and the config hold the
@@ -320,9 +324,10 @@ Public Class frmDataLocation
             Dim _keySQLiteConnString As RegistryKey = Registry.LocalMachine.CreateSubKey("SOFTWARE\\LanviRia\\SQLiteConnString")
             If Not _keySQLiteConnString Is Nothing Then
                 _keySQLiteConnString.SetValue("SQLiteConnString", _sqliteConnectionString)
+                _keySQLiteConnString.Close()
             End If
         Catch ex As Exception
-            XtraMessageBox.Show(ex.Message)
+            Throw
         End Try
     End Sub
 #End Region
@@ -334,14 +339,14 @@ Public Class frmDataLocation
 
             ' A missing key falls back to the default folders below. Values found here replace the
             ' ones just loaded from the config file.
-            Dim vRegkeyVATDBPath As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\\LanviRia\\VATDBPath", True)
+            Dim vRegkeyVATDBPath As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\\LanviRia\\VATDBPath", False)
             If Not vRegkeyVATDBPath Is Nothing Then
                 txtDataSource.Text = Convert.ToString(vRegkeyVATDBPath.GetValue("VATDBPath"))
             Else
                 txtDataSource.Text = "C:\Lanviria\OnlineVAT\VATDB\"
             End If
 
-            Dim vRegkeyXMLPath As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\\LanviRia\\XMLPath", True)
+            Dim vRegkeyXMLPath As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\\LanviRia\\XMLPath", False)
             If Not vRegkeyXMLPath Is Nothing Then
                 txtXmlPath.Text = Convert.ToString(vRegkeyXMLPath.GetValue("XMLPath"))
                 Common._XMLPath = txtXmlPath.Text.Trim
@@ -350,7 +355,7 @@ Public Class frmDataLocation
                 Common._XMLPath = "C:\Lanviria\OnlineVAT\XML\"
             End If
 
-            Dim vRegkeySQLiteConnString As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\\LanviRia\\SQLiteConnString", True)
+            Dim vRegkeySQLiteConnString As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\\LanviRia\\SQLiteConnString", False)
             If Not vRegkeySQLiteConnString Is Nothing Then
                 Common._sqliteConnectionString = Convert.ToString(vRegkeySQLiteConnString.GetValue("SQLiteConnString"))
             Else
