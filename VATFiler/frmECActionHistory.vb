@@ -51,7 +51,11 @@ Public Class frmECActionHistory
     End Sub
 
     Private Sub BarbtnRefresh_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarbtnRefresh.ItemClick
-        LoadData()
+        Try
+            LoadData()
+        Catch ex As Exception
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
     End Sub
 
     Private Sub BarbtnViewXML_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarbtnViewXML.ItemClick
@@ -71,6 +75,9 @@ Public Class frmECActionHistory
                             ' Rows that share a user name and schedule title map to the same temp
                             ' file name, and File.Create replaces any earlier file of that name.
                             strFileName = gvActionHistory.GetRowCellValue(gvActionHistory.FocusedRowHandle, "cAgentCompanyName") & "-" & gvActionHistory.GetRowCellValue(gvActionHistory.FocusedRowHandle, "cScheduleTitle") & ".xml"
+                            For Each c As Char In System.IO.Path.GetInvalidFileNameChars()
+                                strFileName = strFileName.Replace(c, "_"c)
+                            Next
                             ' An empty byte array creates no file and opens nothing.
                             If bytes.Length > 0 Then
                                 fs = System.IO.File.Create(System.IO.Path.GetTempPath + "\" + strFileName, bytes.Length, System.IO.FileOptions.None)
@@ -130,6 +137,8 @@ Public Class frmECActionHistory
         Catch ex As Exception
 
             DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            frmSaveFileDia.Dispose()
         End Try
     End Sub
 
@@ -146,6 +155,8 @@ Public Class frmECActionHistory
             End If
         Catch ex As Exception
             DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            frmSaveFileDia.Dispose()
         End Try
     End Sub
 
@@ -163,6 +174,8 @@ Public Class frmECActionHistory
 
         Catch ex As Exception
             DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            frmSaveFileDia.Dispose()
         End Try
     End Sub
 
