@@ -166,6 +166,7 @@ Public Class frmEvolutionCompanyMaster
                 End If
 
             Catch ex As Exception
+                IsSettingSave = False
                 XtraMessageBox.Show("Connection failed, cannot save record.", Common.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End Try
         End If
