@@ -309,6 +309,7 @@ Public Class frmFileVATReturnsWithHMRCGateway
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message, _applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
+            objFileVATReturn.Dispose()
             objFileVATReturn = Nothing
             Me.Cursor = Cursors.Default
         End Try
