@@ -127,9 +127,10 @@ Public Class frmLinkCompanyMaster
 
 
             ' Both checks must return True for the link to be saved; if either returns False the
-            ' user sees "Linking already present". VB's And does not short-circuit, so both
-            ' queries always run.
-            If objManageCompany.CheckLinkingExistsForVATCompany(VATCompanyID, linkType) And objManageCompany.CheckLinkingExistsForSageCompany(linkCompanyID, linkType) Then
+            ' user sees "Linking already present". When an existing link keeps its VAT company,
+            ' the VAT check is skipped. VB's And does not short-circuit, so the Sage query always runs.
+            Dim keepsVATCompany As Boolean = Not IsNewLinking AndAlso VATCompanyID = CLng(LinkRecord("FK_CompanyID"))
+            If (keepsVATCompany OrElse objManageCompany.CheckLinkingExistsForVATCompany(VATCompanyID, linkType)) And objManageCompany.CheckLinkingExistsForSageCompany(linkCompanyID, linkType) Then
                 If IsNewLinking Then
                     ' The form closes only after a True result. On False it stays open with no
                     ' message.
