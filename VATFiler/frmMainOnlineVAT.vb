@@ -32,6 +32,7 @@ Public Class frmMainOnlineVAT
         Dim objFrmAboutus As Aboutus
         objFrmAboutus = New Aboutus
         objFrmAboutus.ShowDialog()
+        objFrmAboutus.Dispose()
     End Sub
 
     Private Sub OpenLink(ByVal pLinkName As String)
@@ -111,6 +112,7 @@ Public Class frmMainOnlineVAT
                 panelMain.Controls.Clear()
                 Dim r As frmDataLocation = New frmDataLocation
                 r.ShowDialog()
+                r.Dispose()
             Case "Manage Permissions"
                 panelMain.Controls.Clear()
                 UIHelper.AssignAgentScreen.TopLevel = False
@@ -161,6 +163,9 @@ Public Class frmMainOnlineVAT
 
         ' Screen references are cleared before each open, so the screen shown is whatever UIHelper
         ' supplies after this reset.
+        Do While panelMain.Controls.Count > 0
+            panelMain.Controls(0).Dispose()
+        Loop
         NullifyObjects()
 
         ' The trimmed caption is the only key OpenLink uses. Renaming a nav item in the designer
@@ -185,6 +190,7 @@ Public Class frmMainOnlineVAT
         UIHelper.ManageSubmitVATReturn = Nothing
         UIHelper.ManageVATSchedule = Nothing
         UIHelper.ManagePartnerCompany = Nothing
+        UIHelper.ManageEvolutionCompany = Nothing
         UIHelper.AssignAgentScreen = Nothing
         UIHelper.VATSubmissionReport = Nothing
         UIHelper.VATOverdueReport = Nothing

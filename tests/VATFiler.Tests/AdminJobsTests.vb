@@ -190,6 +190,7 @@ Public Class AdminJobsTests
                 Assert.IsType(screen.Value, shown)
                 Assert.True(shown.Visible, screen.Key)
             Next
+            Assert.True(Open(main, "Pastel Evolution Company").Visible)
             Assert.Empty(driver.Messages)
             Assert.Null(Open(main, "Licence Agreement"))
             Assert.StartsWith("Unable to find the file", driver.Last)
