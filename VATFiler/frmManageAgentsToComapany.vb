@@ -29,6 +29,7 @@ Public Class frmManageAgentsToComapany
             ' Add passes 0, while Edit passes the focused row's FK_AgentID.
             objAgentCompany.AgentID = 0
             objAgentCompany.ShowDialog()
+            objAgentCompany.Dispose()
             LoadData()
             ' Row handles are positions, so the same position is refocused, not necessarily the
             ' same record.
@@ -47,6 +48,7 @@ Public Class frmManageAgentsToComapany
                 ' return that field.
                 objAgentCompany.AgentID = gvAgentCompany.GetRowCellValue(gvAgentCompany.FocusedRowHandle, "FK_AgentID")
                 objAgentCompany.ShowDialog()
+                objAgentCompany.Dispose()
                 LoadData()
                 If intOldRowHandle >= 0 Then gvAgentCompany.FocusedRowHandle = intOldRowHandle
             Else
