@@ -49,6 +49,7 @@ Public Class frmManageCompany
                 ' The add path passes 0, while the edit path passes the row's PK_CompanyID.
                 frmCompany.CompanyID = 0
                 frmCompany.ShowDialog()
+                frmCompany.Dispose()
 
                 LoadData()
                 If intOldRowHandle >= 0 Then
@@ -76,6 +77,7 @@ Public Class frmManageCompany
 
                 frmCompany.CompanyID = CInt(gvCompany.GetRowCellValue(gvCompany.FocusedRowHandle, "PK_CompanyID"))
                 frmCompany.ShowDialog()
+                frmCompany.Dispose()
 
                 LoadData()
                 If intOldRowHandle >= 0 Then
