@@ -95,6 +95,7 @@ Public Class frmManageECSalesList
 
                 objECSale.VATCompanyID = CInt(gvEC.GetRowCellValue(gvEC.FocusedRowHandle, "FK_CompanyID"))
                 objECSale.ShowDialog()
+                objECSale.Dispose()
                 LoadData(True)
                 If intOldRowHandle >= 0 Then
                     gvEC.FocusedRowHandle = intOldRowHandle
@@ -153,6 +154,7 @@ Public Class frmManageECSalesList
                             objECSale.OpenReadOnly = True
                         End If
                         objECSale.ShowDialog()
+                        objECSale.Dispose()
                         LoadData(True)
                         If intOldRowHandle >= 0 Then
                             gvEC.FocusedRowHandle = intOldRowHandle
@@ -165,7 +167,8 @@ Public Class frmManageECSalesList
                 DevExpress.XtraEditors.XtraMessageBox.Show("Please select record to update.", Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
         Catch ex As Exception
-
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, 
+                                                       Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
