@@ -298,11 +298,13 @@ Public Class frmManageECSchedule
 
                     ' A Duration of 0 ends here, before the company or start date is looked at.
                     If frm.Duration = 0 Then
+                        frm.Dispose()
                         Exit Sub
                     End If
 
                     intDuration = frm.Duration
                     intDuePeriod = frm.DuePeriod
+                    frm.Dispose()
 
 
 
@@ -333,6 +335,7 @@ Public Class frmManageECSchedule
                         If Not dt.Year = 1 Then
                             dtStartFromDate = frmInputDate.dDate
                         End If
+                        frmInputDate.Dispose()
                         frmInputDate = Nothing
 
 
@@ -431,7 +434,7 @@ Public Class frmManageECSchedule
                             End Select
                             LoadData(True)
                         Catch ex As Exception
-
+                            XtraMessageBox.Show(ex.Message, _applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Try
                     End If
                 End If
@@ -441,6 +444,8 @@ Public Class frmManageECSchedule
 
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message, _applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            objManageECSchedule.Dispose()
         End Try
     End Sub
 
