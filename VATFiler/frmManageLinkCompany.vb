@@ -88,6 +88,7 @@ Public Class frmManageLinkCompany
         ' ShowDialog is modal, so the reload below runs only after the dialog closes, whatever its
         ' result.
         frmLinkCompany.ShowDialog()
+        frmLinkCompany.Dispose()
         LoadLink()
     End Sub
 #End Region
@@ -95,12 +96,13 @@ Public Class frmManageLinkCompany
 #Region "Edit A Link Company Record"
     Private Sub EditLink()
         Dim drLink As DataRow
-        If (gvLink.RowCount > 0) Then
+        If (gvLink.RowCount > 0 And gvLink.FocusedRowHandle >= 0) Then
             drLink = gvLink.GetDataRow(gvLink.FocusedRowHandle)
             Dim frmLinkCompany As New frmLinkCompanyMaster
             frmLinkCompany.LinkRecord = drLink
             frmLinkCompany.IsNewLinking = False
             frmLinkCompany.ShowDialog()
+            frmLinkCompany.Dispose()
             LoadLink()
         Else
             XtraMessageBox.Show("No record present to edit link.", Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
