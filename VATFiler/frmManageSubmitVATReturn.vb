@@ -38,6 +38,7 @@ Public Class frmManageSubmitVATReturn
                 End If
                 objfrmSumbitVat.VATCompanyID = CType(gvVAT.GetRowCellValue(gvVAT.FocusedRowHandle, "FK_CompanyID"), Integer)
                 objfrmSumbitVat.ShowDialog()
+                objfrmSumbitVat.Dispose()
                 ' The grid is reloaded after the dialog closes so changes made in it appear in the
                 ' list.
                 LoadData(True)
@@ -51,6 +52,7 @@ Public Class frmManageSubmitVATReturn
             XtraMessageBox.Show(ex.Message, _applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             objSubmitVAT.Dispose()
+            objSubmitVAT = New clsSubmitVatReturn
         End Try
     End Sub
 
@@ -164,6 +166,7 @@ Public Class frmManageSubmitVATReturn
                     objfrmSumbitVat.IsNew = False
                     objfrmSumbitVat.VATCompanyID = CType(gvVAT.GetRowCellValue(gvVAT.FocusedRowHandle, "FK_CompanyID"), Integer)
                     objfrmSumbitVat.ShowDialog()
+                    objfrmSumbitVat.Dispose()
                     LoadData(True)
                     If intOldRowHandle >= 0 Then
                         gvVAT.FocusedRowHandle = intOldRowHandle
@@ -201,6 +204,7 @@ Public Class frmManageSubmitVATReturn
                     objfrmShowVATHistory.StartPosition = FormStartPosition.CenterParent
                     objfrmShowVATHistory.VATReturnID = CType(gvVAT.GetRowCellValue(gvVAT.FocusedRowHandle, "PK_VatReturnID"), Integer)
                     objfrmShowVATHistory.ShowDialog()
+                    objfrmShowVATHistory.Dispose()
                     If intOldRowHandle >= 0 Then
                         gvVAT.FocusedRowHandle = intOldRowHandle
                     End If
