@@ -23,10 +23,10 @@ Public Class frmManageVATSchedule
 
             fSchdle.ShowDialog()
             LoadData(True)
-            If intOldRowHandle >= 0 Then gvVAT.FocusedRowHandle = intOldRowHandle
             ' Called directly with Nothing arguments, which the handler does not use, to re-apply
             ' the company filter.
             lkpCompany_EditValueChanged(Nothing, Nothing)
+            If intOldRowHandle >= 0 Then gvVAT.FocusedRowHandle = intOldRowHandle
         Catch ex As Exception
             DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
@@ -69,8 +69,8 @@ Public Class frmManageVATSchedule
                 End If
                 fSchdle.ShowDialog()
                 LoadData(True)
-                If intOldRowHandle >= 0 Then gvVAT.FocusedRowHandle = intOldRowHandle
                 lkpCompany_EditValueChanged(Nothing, Nothing)
+                If intOldRowHandle >= 0 Then gvVAT.FocusedRowHandle = intOldRowHandle
             Else
                 DevExpress.XtraEditors.XtraMessageBox.Show("Please select record to edit.", Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
@@ -252,14 +252,15 @@ Partial Public Class frmManageVATSchedule
         Dim objScheduleMaster As New clsManageVATSchedule
         Try
             If Not IsNothing(lkpCompany.EditValue) Then
-                If DevExpress.XtraEditors.XtraMessageBox.Show("Do you want to generate schedule automatically for the company " & lkpCompany.SelectedText & "?", Common._applicationName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                If DevExpress.XtraEditors.XtraMessageBox.Show("Do you want to generate schedule automatically for the company " & lkpCompany.Text & "?", Common._applicationName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     'Get duration and Due date vaue
                     Dim objAutoGenerate As New frmAutoGenerate
                     objAutoGenerate.ShowDialog()
-                    ' A zero duration from the dialog ends here without inserting anything.
-                    If objAutoGenerate.Duration = 0 Then Exit Sub
                     Dim intDuration As Integer = objAutoGenerate.Duration
                     Dim intDuePeriod As Integer = objAutoGenerate.DuePeriod
+                    objAutoGenerate.Dispose()
+                    ' A zero duration from the dialog ends here without inserting anything.
+                    If intDuration = 0 Then Exit Sub
 
                     'Get last month from Table
                     Dim dtblMonth As DataTable = CType(objScheduleMaster.GetLastMonthOfcompany(lkpCompany.EditValue), DataTable)
@@ -287,7 +288,7 @@ Partial Public Class frmManageVATSchedule
                         If frmInputDate.dDate.Year <> 1 Then
                             dtStartDate = frmInputDate.dDate
                         End If
-                        frmInputDate = Nothing
+                        frmInputDate.Dispose()
                     End If
 
                     'Call Insert function by looping
@@ -373,6 +374,8 @@ Partial Public Class frmManageVATSchedule
                             End Select
                             LoadData(True)
                         Catch exGenerate As Exception
+                            DevExpress.XtraEditors.XtraMessageBox.Show(exGenerate.Message, Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            LoadData(True)
                         End Try
                     End If
                 End If
@@ -382,6 +385,8 @@ Partial Public Class frmManageVATSchedule
             End If
         Catch ex As Exception
             DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            objScheduleMaster.Dispose()
         End Try
     End Sub
 
