@@ -192,7 +192,7 @@ Public Class frmMapping
                 ' The saved bIsTaxTYpe flag picks the list. Checking the tax-types radio here
                 ' fires its CheckedChanged handler, which binds the lists. The GL/tax-box handler
                 ' is skipped because blnFormLoad is still False.
-                If dtMappingDetails.Rows.Count > 0 Then
+                If dtMappingDetails IsNot Nothing AndAlso dtMappingDetails.Rows.Count > 0 Then
                     If dtMappingDetails.Rows(0).Item("bIsTaxTYpe") Then
                         rdbPartner_TaxTypes.Checked = True
                     End If
@@ -248,7 +248,7 @@ Public Class frmMapping
                 ' Kept so the radio handlers can reload the Evolution lists later.
                 connString = dtEvolution.Rows(0).Item("cConnectionString").ToString.Trim
 
-                If dtMappingDetails.Rows.Count > 0 Then
+                If dtMappingDetails IsNot Nothing AndAlso dtMappingDetails.Rows.Count > 0 Then
                     If dtMappingDetails.Rows(0).Item("bIsTaxTYpe") Then
                         rdbEvo_TaxTypes.Checked = True
                     End If
