@@ -49,6 +49,7 @@ Public Class frmPartnerCompanyMaster
         End Try
     End Sub
     Private Sub txtCompanyPath_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCompanyPath.TextChanged
+        btnSave.Enabled = False
 
     End Sub
 
