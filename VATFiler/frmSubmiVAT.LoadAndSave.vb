@@ -55,7 +55,9 @@ Partial Public Class frmSubmiVAT
 
                 End If
             End If
-            objVAT.Dispose()
+            If Not e.Cancel Then
+                objVAT.Dispose()
+            End If
         Catch ex As Exception
             DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
