@@ -443,7 +443,7 @@ Partial Class frmSubmiVAT
         Me.txtVATDueOutput.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
         Me.txtVATDueOutput.Properties.Mask.ShowPlaceHolders = False
         Me.txtVATDueOutput.Properties.Mask.UseMaskAsDisplayFormat = True
-        Me.txtVATDueOutput.Properties.MaxLength = 10
+        Me.txtVATDueOutput.Properties.MaxLength = 14
         Me.txtVATDueOutput.Size = New System.Drawing.Size(106, 20)
         Me.txtVATDueOutput.TabIndex = 0
         '
