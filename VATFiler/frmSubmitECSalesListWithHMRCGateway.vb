@@ -451,13 +451,13 @@ Public Class frmSubmitECSalesListWithHMRCGateway
                     Me.gvEC.FocusedRowHandle = intOldRowHandle
                 End If
             Else
-                ' Any exception raised below is caught and ignored without a message.
+                ' Any exception raised below is caught and shown in a message.
                 DevExpress.XtraEditors.XtraMessageBox.Show("Please select record to view details.", Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
 
 
         Catch ex As Exception
-
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
