@@ -119,6 +119,8 @@ Public Class frmSubmitVATAudit
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message, Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
+        Finally
+            objDialogSave.Dispose()
         End Try
     End Sub
 
@@ -137,6 +139,8 @@ Public Class frmSubmitVATAudit
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message, Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
+        Finally
+            objDialogSave.Dispose()
         End Try
     End Sub
 
@@ -155,6 +159,8 @@ Public Class frmSubmitVATAudit
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message, Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
+        Finally
+            objDialogSave.Dispose()
         End Try
     End Sub
 
