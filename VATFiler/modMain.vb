@@ -471,10 +471,12 @@ Public Class clsHMRC
             Dim swPostData As New StreamWriter(myHttpWebRequest.GetRequestStream)
             swPostData.Write(strXmlfilecontents)
             swPostData.Close()
-            Dim response As HttpWebResponse = DirectCast(myHttpWebRequest.GetResponse(), HttpWebResponse)
-            Dim reader As New StreamReader(response.GetResponseStream)
-            doc.PreserveWhitespace = True
-            doc.LoadXml(reader.ReadToEnd)
+            Using response As HttpWebResponse = DirectCast(myHttpWebRequest.GetResponse(), HttpWebResponse)
+                Using reader As New StreamReader(response.GetResponseStream)
+                    doc.PreserveWhitespace = True
+                    doc.LoadXml(reader.ReadToEnd)
+                End Using
+            End Using
             strfilename.Replace("Submit", "Response")
             ' Replaces every "Submit" in the full path, not only the file-name prefix. The line
             ' above has no effect because its result is discarded.
@@ -485,7 +487,7 @@ Public Class clsHMRC
         Catch ex As Exception
             ' These branches match exception message text, so they depend on the exact wording of
             ' the messages. Any other error is rethrown unchanged.
-            If ex.Message.Contains("netwok path not fond") Then
+            If ex.Message.Contains("network path was not found") Then
                 Throw New Exception("2:Netwok Path not found.")
             ElseIf ex.Message.Contains("An error occurred while parsing") Then
                 Throw New Exception(ex.Message & vbCrLf & "An error occurred while parsing entities, please check VAT Registration Number and HMRC login name and password.")
@@ -592,10 +594,12 @@ Public Class clsHMRC
             Dim swPostData As New StreamWriter(myHttpWebRequest.GetRequestStream)
             swPostData.Write(strXmlfilecontents)
             swPostData.Close()
-            Dim response As HttpWebResponse = DirectCast(myHttpWebRequest.GetResponse(), HttpWebResponse)
-            Dim reader As New StreamReader(response.GetResponseStream)
+            Using response As HttpWebResponse = DirectCast(myHttpWebRequest.GetResponse(), HttpWebResponse)
+                Using reader As New StreamReader(response.GetResponseStream)
 
-            doc.LoadXml(reader.ReadToEnd)
+                    doc.LoadXml(reader.ReadToEnd)
+                End Using
+            End Using
             ' Case-sensitive, and every "poll" in the path is replaced. For example,
             ' other\poll_X.xml becomes other\pollResponse_X.xml. A name that already contains
             ' pollResponse would become pollResponseResponse.
