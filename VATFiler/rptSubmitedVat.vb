@@ -190,6 +190,8 @@ Public Class rptSubmitedVat
                                                               Common._applicationName, _
                                                               Windows.Forms.MessageBoxButtons.OK, _
                                                               Windows.Forms.MessageBoxIcon.Error)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
 
@@ -212,6 +214,8 @@ Public Class rptSubmitedVat
                                                               Common._applicationName, _
                                                               Windows.Forms.MessageBoxButtons.OK, _
                                                               Windows.Forms.MessageBoxIcon.Error)
+        Finally
+            frm.Dispose()
         End Try
 
     End Sub
@@ -235,6 +239,8 @@ Public Class rptSubmitedVat
                                                               Common._applicationName, _
                                                               Windows.Forms.MessageBoxButtons.OK, _
                                                               Windows.Forms.MessageBoxIcon.Error)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
 
@@ -306,9 +312,9 @@ Public Class rptSubmitedVat
 
     Private Sub barBtnViewReport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles barBtnViewReport.ItemClick
         Try
-            ' The warning is shown only when the handle is -1. Any other handle is passed on to
+            ' The warning is shown when the handle is negative. A data row handle is passed on to
             ' the report viewer.
-            If gvVAT.FocusedRowHandle <> -1 Then
+            If gvVAT.FocusedRowHandle >= 0 Then
                 Dim objRpt As New clsVatSubReportViewer
                 ' The report id comes from the PK_VatReturnID field of the focused row, and the
                 ' correlation id comes from the same row.
