@@ -128,6 +128,8 @@ Public Class rptSubmittedECSalesList
             End If
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message, Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
 
@@ -145,6 +147,8 @@ Public Class rptSubmittedECSalesList
             End If
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message, Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
 
@@ -162,6 +166,8 @@ Public Class rptSubmittedECSalesList
             End If
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message, Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
 
@@ -199,7 +205,7 @@ Public Class rptSubmittedECSalesList
                             ' The name comes from the row, for example "ABC Ltd" and "Q1" give
                             ' "ABC Ltd-Q1.xml", so opening the same row again overwrites the same
                             ' temp file.
-                            fileName = gvEC.GetRowCellValue(gvEC.FocusedRowHandle, "cAgentCompanyName") & "-" & gvEC.GetRowCellValue(gvEC.FocusedRowHandle, "cScheduleTitle") & ".xml"
+                            fileName = SafeFileName(gvEC.GetRowCellValue(gvEC.FocusedRowHandle, "cAgentCompanyName") & "-" & gvEC.GetRowCellValue(gvEC.FocusedRowHandle, "cScheduleTitle")) & ".xml"
                             ' An empty array writes and opens nothing, with no message.
                             If b.Length > 0 Then
                                 outFile = File.Create(Path.GetTempPath() + "\" + fileName, b.Length, FileOptions.None)
@@ -222,6 +228,13 @@ Public Class rptSubmittedECSalesList
         Finally
         End Try
     End Sub
+
+    Private Function SafeFileName(ByVal name As String) As String
+        For Each c As Char In Path.GetInvalidFileNameChars()
+            name = name.Replace(c, "_"c)
+        Next
+        Return name
+    End Function
 
 #End Region
 
