@@ -100,6 +100,8 @@ Public Class rptVATOverDue
             End If
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message, _applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            dlgSaveFile.Dispose()
         End Try
     End Sub
 
@@ -116,6 +118,8 @@ Public Class rptVATOverDue
             End If
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message, _applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            dlgSaveFile.Dispose()
         End Try
     End Sub
 
@@ -132,6 +136,8 @@ Public Class rptVATOverDue
             End If
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message, _applicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            dlgSaveFile.Dispose()
         End Try
     End Sub
 
