@@ -922,4 +922,15 @@ Public Class Common
 
     End Function
 
+    ''' <summary>
+    ''' Company names and schedule titles name the temp files that viewed XML is written to, so
+    ''' characters a file name cannot hold, such as / or :, become _.
+    ''' </summary>
+    Public Shared Function SafeFileName(ByVal name As String) As String
+        For Each c As Char In IO.Path.GetInvalidFileNameChars()
+            name = name.Replace(c, "_"c)
+        Next
+        Return name
+    End Function
+
 End Class

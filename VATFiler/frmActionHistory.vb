@@ -63,10 +63,7 @@ Public Class frmActionHistory
                             ' The file name is taken from the user name and schedule title, so
                             ' rows sharing both write to the same temp file, and File.Create
                             ' replaces what an earlier view left there.
-                            sFileName = gvActionHistory.GetRowCellValue(gvActionHistory.FocusedRowHandle, "cAgentCompanyName") & "-" & gvActionHistory.GetRowCellValue(gvActionHistory.FocusedRowHandle, "cScheduleTitle") & ".xml"
-                            For Each cInvalid As Char In IO.Path.GetInvalidFileNameChars()
-                                sFileName = sFileName.Replace(cInvalid, "_"c)
-                            Next
+                            sFileName = SafeFileName(gvActionHistory.GetRowCellValue(gvActionHistory.FocusedRowHandle, "cAgentCompanyName") & "-" & gvActionHistory.GetRowCellValue(gvActionHistory.FocusedRowHandle, "cScheduleTitle")) & ".xml"
                             ' A zero-length array does nothing and shows no message.
                             If bXML.Length > 0 Then
                                 fsXML = File.Create(IO.Path.GetTempPath() & "\" & sFileName, bXML.Length, FileOptions.None)

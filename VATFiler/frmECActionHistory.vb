@@ -74,10 +74,7 @@ Public Class frmECActionHistory
                             bytes = gvActionHistory.GetRowCellValue(gvActionHistory.FocusedRowHandle, "cVatXML")
                             ' Rows that share a user name and schedule title map to the same temp
                             ' file name, and File.Create replaces any earlier file of that name.
-                            strFileName = gvActionHistory.GetRowCellValue(gvActionHistory.FocusedRowHandle, "cAgentCompanyName") & "-" & gvActionHistory.GetRowCellValue(gvActionHistory.FocusedRowHandle, "cScheduleTitle") & ".xml"
-                            For Each c As Char In System.IO.Path.GetInvalidFileNameChars()
-                                strFileName = strFileName.Replace(c, "_"c)
-                            Next
+                            strFileName = SafeFileName(gvActionHistory.GetRowCellValue(gvActionHistory.FocusedRowHandle, "cAgentCompanyName") & "-" & gvActionHistory.GetRowCellValue(gvActionHistory.FocusedRowHandle, "cScheduleTitle")) & ".xml"
                             ' An empty byte array creates no file and opens nothing.
                             If bytes.Length > 0 Then
                                 fs = System.IO.File.Create(System.IO.Path.GetTempPath + "\" + strFileName, bytes.Length, System.IO.FileOptions.None)

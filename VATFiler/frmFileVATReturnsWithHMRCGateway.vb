@@ -347,7 +347,7 @@ Public Class frmFileVATReturnsWithHMRCGateway
 
                         ' The file name comes from row text. Characters not allowed in file names
                         ' make File.Create throw, and the error is shown below.
-                        Dim strFileName As String = gvVAT.GetRowCellValue(gvVAT.FocusedRowHandle, "cAgentCompanyName") & "-" & gvVAT.GetRowCellValue(gvVAT.FocusedRowHandle, "cScheduleTitle") & ".xml"
+                        Dim strFileName As String = SafeFileName(gvVAT.GetRowCellValue(gvVAT.FocusedRowHandle, "cAgentCompanyName") & "-" & gvVAT.GetRowCellValue(gvVAT.FocusedRowHandle, "cScheduleTitle")) & ".xml"
                         Try
                             ' Failure to delete an old copy is ignored. File.Create then
                             ' overwrites it, or throws if the file is locked.

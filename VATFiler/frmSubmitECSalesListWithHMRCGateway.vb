@@ -391,7 +391,7 @@ Public Class frmSubmitECSalesListWithHMRCGateway
                         Dim fileBytes As [Byte]() = Me.gvEC.GetRowCellValue(Me.gvEC.FocusedRowHandle, "cSubmitXML")
                         ' The file goes in the temp folder, named from the agent company and the
                         ' schedule title. Opening the same schedule again reuses this name.
-                        tempFilepath = Me.gvEC.GetRowCellValue(Me.gvEC.FocusedRowHandle, "cAgentCompanyName") & "-" & Me.gvEC.GetRowCellValue(Me.gvEC.FocusedRowHandle, "cScheduleTitle") & ".xml"
+                        tempFilepath = SafeFileName(Me.gvEC.GetRowCellValue(Me.gvEC.FocusedRowHandle, "cAgentCompanyName") & "-" & Me.gvEC.GetRowCellValue(Me.gvEC.FocusedRowHandle, "cScheduleTitle")) & ".xml"
                         Try
                             ' A failed delete is ignored, for example when a viewer still has the
                             ' file open. File.Create may then throw, and the outer handler shows

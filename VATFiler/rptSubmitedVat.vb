@@ -97,7 +97,7 @@ Public Class rptSubmitedVat
                         ' "Q1" give "X-Q1.xml". Two returns with the same pair share one temp
                         ' file, and the later one overwrites it. A character not allowed in file
                         ' names makes File.Create throw, which the Catch below reports.
-                        sFilename = gvVAT.GetRowCellValue(gvVAT.FocusedRowHandle, "cAgentCompanyName") & "-" & gvVAT.GetRowCellValue(gvVAT.FocusedRowHandle, "cScheduleTitle") & ".xml"
+                        sFilename = SafeFileName(gvVAT.GetRowCellValue(gvVAT.FocusedRowHandle, "cAgentCompanyName") & "-" & gvVAT.GetRowCellValue(gvVAT.FocusedRowHandle, "cScheduleTitle")) & ".xml"
 
                         If XML.Length > 0 Then
 
@@ -279,7 +279,7 @@ Public Class rptSubmitedVat
                     If gvVAT.GetRowCellValue(gvVAT.FocusedRowHandle, "cVatXML") IsNot System.DBNull.Value Then
 
                         XML = gvVAT.GetRowCellValue(gvVAT.FocusedRowHandle, "cVatXML")
-                        sFilename = "Ack-" & gvVAT.GetRowCellValue(gvVAT.FocusedRowHandle, "cAgentCompanyName") & "-" & gvVAT.GetRowCellValue(gvVAT.FocusedRowHandle, "cScheduleTitle") & ".xml"
+                        sFilename = SafeFileName("Ack-" & gvVAT.GetRowCellValue(gvVAT.FocusedRowHandle, "cAgentCompanyName") & "-" & gvVAT.GetRowCellValue(gvVAT.FocusedRowHandle, "cScheduleTitle")) & ".xml"
 
                         If XML.Length > 0 Then
 

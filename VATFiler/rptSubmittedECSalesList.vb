@@ -229,13 +229,6 @@ Public Class rptSubmittedECSalesList
         End Try
     End Sub
 
-    Private Function SafeFileName(ByVal name As String) As String
-        For Each c As Char In Path.GetInvalidFileNameChars()
-            name = name.Replace(c, "_"c)
-        Next
-        Return name
-    End Function
-
 #End Region
 
 #Region "View Acknowledgment XML"
@@ -252,7 +245,7 @@ Public Class rptSubmittedECSalesList
                             b = gvEC.GetRowCellValue(gvEC.FocusedRowHandle, "cVatXML")
                             ' The "Ack-" prefix keeps the acknowledgement apart from the submitted
                             ' XML of the same row, e.g. "Ack-ABC Ltd-Q1.xml".
-                            fileName = "Ack-" & gvEC.GetRowCellValue(gvEC.FocusedRowHandle, "cAgentCompanyName") & "-" & gvEC.GetRowCellValue(gvEC.FocusedRowHandle, "cScheduleTitle") & ".xml"
+                            fileName = SafeFileName("Ack-" & gvEC.GetRowCellValue(gvEC.FocusedRowHandle, "cAgentCompanyName") & "-" & gvEC.GetRowCellValue(gvEC.FocusedRowHandle, "cScheduleTitle")) & ".xml"
                             If b.Length > 0 Then
                                 outFile = File.Create(Path.GetTempPath() + "\" + fileName, b.Length, FileOptions.None)
                                 outFile.Write(b, 0, b.Length)
