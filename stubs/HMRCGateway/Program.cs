@@ -94,18 +94,18 @@ static class Gateway
         if (cls == Vat)
         {
             decimal due = num("TotalVAT") - num("VATReclaimedOnInputs");
-            inner = "<VATDeclarationResponse xmlns=\"http://www.govtalk.gov.uk/taxation/vat/VATDeclarationResponse/2\"><PeriodID>" + X(val("PeriodID"))
-                + "</PeriodID><PaymentNotification><Narrative>" + X("VAT return for period " + val("PeriodID") + " received on " + now + ". "
+            inner = "<VATDeclarationResponse xmlns=\"http://www.govtalk.gov.uk/taxation/vat/VATDeclarationResponse/2\"><PeriodID>" + Escape(val("PeriodID"))
+                + "</PeriodID><PaymentNotification><Narrative>" + Escape("VAT return for period " + val("PeriodID") + " received on " + now + ". "
                 + (due > 0 ? "Net VAT of " + val("NetVAT") + " GBP is payable." : due < 0 ? "Net VAT of " + val("NetVAT") + " GBP is repayable." : "No VAT is payable."))
-                + "</Narrative><NetVAT>" + X(val("NetVAT")) + "</NetVAT></PaymentNotification></VATDeclarationResponse>";
+                + "</Narrative><NetVAT>" + Escape(val("NetVAT")) + "</NetVAT></PaymentNotification></VATDeclarationResponse>";
         }
         else
         {
             var lines = body.SelectNodes(".//*[local-name()='EuropeanSale']").Cast<XmlElement>().ToList();
             decimal total = lines.Sum(l => decimal.Parse(l.SelectSingleNode("*[local-name()='TotalValueOfSupplies']").InnerText, CultureInfo.InvariantCulture));
             inner = "<EuropeanSalesDeclarationResponse xmlns=\"http://www.govtalk.gov.uk/taxation/vat/europeansalesdeclarationresponse/1\"><ResponseDetail><VATRegNo>"
-                + X(doc.SelectSingleNode("//g:GovTalkDetails/g:Keys/g:Key[@Type='VATRegNo']", ns)?.InnerText ?? "") + "</VATRegNo><TaxMonth>" + X(val("TaxMonth"))
-                + "</TaxMonth><TaxYear>" + X(val("TaxMonthPeriodYear")) + "</TaxYear></ResponseDetail><AcceptanceDetail><DeclarationReference>" + ++declarations
+                + Escape(doc.SelectSingleNode("//g:GovTalkDetails/g:Keys/g:Key[@Type='VATRegNo']", ns)?.InnerText ?? "") + "</VATRegNo><TaxMonth>" + Escape(val("TaxMonth"))
+                + "</TaxMonth><TaxYear>" + Escape(val("TaxMonthPeriodYear")) + "</TaxYear></ResponseDetail><AcceptanceDetail><DeclarationReference>" + ++declarations
                 + "</DeclarationReference><DateReceived>" + now + "</DateReceived><TotalLines>" + lines.Count + "</TotalLines><TotalValue>"
                 + total.ToString(CultureInfo.InvariantCulture) + "</TotalValue></AcceptanceDetail></EuropeanSalesDeclarationResponse>";
         }
@@ -128,15 +128,15 @@ static class Gateway
     // An error as the program reads it: in GovTalkErrors and again in the Body's ErrorResponse.
     static string[] Error(string raisedBy, string number, string type, string text, string location)
     {
-        string e = "<Error><RaisedBy>" + raisedBy + "</RaisedBy><Number>" + number + "</Number><Type>" + type + "</Type><Text>" + X(text) + "</Text><Location>" + location + "</Location></Error>";
+        string e = "<Error><RaisedBy>" + raisedBy + "</RaisedBy><Number>" + number + "</Number><Type>" + type + "</Type><Text>" + Escape(text) + "</Text><Location>" + location + "</Location></Error>";
         return new[] { "error", "<GovTalkErrors>" + e + "</GovTalkErrors>", "<ErrorResponse xmlns=\"http://www.govtalk.gov.uk/CM/errorresponse\" SchemaVersion=\"2.0\">" + e + "</ErrorResponse>" };
     }
 
     static string Reply(string cls, string id, string function, string[] r) =>
-        "<GovTalkMessage xmlns=\"" + Env + "\"><EnvelopeVersion>2.0</EnvelopeVersion><Header><MessageDetails><Class>" + X(cls) + "</Class><Qualifier>" + r[0]
-        + "</Qualifier><Function>" + X(function) + "</Function><CorrelationID>" + X(id) + "</CorrelationID><ResponseEndPoint PollInterval=\"10\">" + X(endPoint)
+        "<GovTalkMessage xmlns=\"" + Env + "\"><EnvelopeVersion>2.0</EnvelopeVersion><Header><MessageDetails><Class>" + Escape(cls) + "</Class><Qualifier>" + r[0]
+        + "</Qualifier><Function>" + Escape(function) + "</Function><CorrelationID>" + Escape(id) + "</CorrelationID><ResponseEndPoint PollInterval=\"10\">" + Escape(endPoint)
         + "</ResponseEndPoint><GatewayTimestamp>" + DateTime.UtcNow.ToString("yyyy-MM-ddTHH:mm:ss.fff") + "</GatewayTimestamp></MessageDetails><SenderDetails /></Header>"
         + "<GovTalkDetails><Keys />" + r[1] + "</GovTalkDetails><Body>" + r[2] + "</Body></GovTalkMessage>";
 
-    static string X(string s) => SecurityElement.Escape(s);
+    static string Escape(string s) => SecurityElement.Escape(s);
 }
