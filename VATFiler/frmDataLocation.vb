@@ -67,10 +67,8 @@ Public Class frmDataLocation
                     'Set datasource path
                     SetDataSourcePath()
                     ' The text box value wins over the last Browse, so a typed path becomes the move target
-                    ' here. OldVATDBPath then comes from the form load or the last Browse.
-                    If NewVATDBPath <> txtDataSource.Text.Trim() Then
-                        NewVATDBPath = txtDataSource.Text.Trim()
-                    End If
+                    ' here. OldVATDBPath then comes from the form load or the first Browse.
+                    NewVATDBPath = txtDataSource.Text.Trim()
                     'Copy database file from current location to new location
                     CopyDatabaseFileToDetination(OldVATDBPath, NewVATDBPath)
                     'Save datasource and xml path value in window registry
