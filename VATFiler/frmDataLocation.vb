@@ -25,11 +25,9 @@ Public Class frmDataLocation
             ' The move source is the text box value at the time of browsing, so a manual edit
             ' before Browse changes what gets moved.
             OldVATDBPath = strPath
-            NewVATDBPath = strPath
         Else
             txtDataSource.Text = FolderBrowserDialog1.SelectedPath
             If OldVATDBPath = String.Empty Then OldVATDBPath = strPath
-            NewVATDBPath = txtDataSource.Text.Trim
         End If
     End Sub
 
