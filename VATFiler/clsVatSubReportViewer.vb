@@ -8,7 +8,7 @@ Public Class clsVatSubReportViewer
     Public iPk_VatSubmittedId As Integer
     Public strCorrelation As String
     Dim dSubmitdate As Date
-    Dim strtime As String
+    Dim strtime As String = ""
     Public Sub ShowVatSubReport()
         Try
             ' Must run first: it sets strtime, which the timestamp label below reads.
@@ -131,7 +131,7 @@ Public Class clsVatSubReportViewer
                 Using xrdVatFile As Xml.XmlReader = Xml.XmlReader.Create(IO.Path.GetTempPath() & "\" & strfilename, xrsSettings)
                     dsVatFile.ReadXml(xrdVatFile)
                 End Using
-                If Not IsDBNull(dsVatFile.Tables("SuccessResponse")) Then
+                If Not IsNothing(dsVatFile.Tables("SuccessResponse")) Then
                     If dsVatFile.Tables("SuccessResponse").Rows.Count > 0 Then
                         strtime = dsVatFile.Tables("SuccessResponse").Rows(0).Item("AcceptedTime")
                     End If

@@ -120,6 +120,14 @@ Public Class GatewayTests
         Assert.Contains("<NetVAT>600.00</NetVAT>", Text.Encoding.UTF8.GetString(submitted("cVatXML")))
         Assert.Contains("<Qualifier>response</Qualifier><Function>delete</Function><CorrelationID>" & submitted("cCorrelationID"), File.ReadAllText(Directory.GetFiles(Common._XMLPath, "DeleteResponseVAT_*", SearchOption.AllDirectories).Single()))
         Assert.Equal({"response", "Acme Ltd"}, {history.Rows(0)("cStatus"), history.Rows(0)("cCompanyName")})
+        ' A stored response with no accepted time still gives the report.
+        TestData.Query("update TrnVATSubmitted set cVatXML = cast('<GovTalkMessage><Body/></GovTalkMessage>' as blob)")
+        Using answerer As New MessageBoxCloser
+            Dim report = OpenScreen(Of rptSubmitedVat)("VAT Returns Submission Report")
+            report.gvVAT.FocusedRowHandle = 0
+            report.barBtnViewReport.PerformClick()
+            Assert.Equal({"Form xtraRptVatSubmission"}, answerer.Messages)
+        End Using
     End Sub
 
     <Fact>
