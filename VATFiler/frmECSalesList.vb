@@ -263,9 +263,9 @@ Public Class frmECSalesList
             Next
             If strNotValidVatIndicator.Length > 0 Then
                 XtraMessageBox.Show("VAT numbers are invalid for following Customers." & vbCrLf & strNotValidVatIndicator, _applicationName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                ' Invalid numbers only produce a warning. The function still returns True, so the
-                ' save goes ahead with those rows marked bIsValidEntry = 1.
-                Return True
+                ' Invalid numbers only produce a warning. The indicator check still decides, so the
+                ' save can go ahead with those rows marked bIsValidEntry = 1.
+                Return ValidateIndicator()
             Else
                 Return ValidateIndicator()
             End If
@@ -357,8 +357,8 @@ Public Class frmECSalesList
 
     Private Sub gvECSalesList_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles gvECSalesList.KeyDown
         ' Escape drops the trailing placeholder row while its customer is still blank.
-        If e.KeyCode = Keys.Escape Then
-            If (gvECSalesList.GetRowCellValue(gvECSalesList.RowCount - 1, "CustomerDesc") = Nothing) Or (gvECSalesList.GetRowCellValue(gvECSalesList.RowCount - 1, "CustomerDesc").ToString = "") Then
+        If e.KeyCode = Keys.Escape AndAlso dtEC.Rows.Count > 0 Then
+            If Convert.ToString(gvECSalesList.GetRowCellValue(gvECSalesList.RowCount - 1, "CustomerDesc")) = "" Then
 
                 dtEC.Rows.RemoveAt(dtEC.Rows.Count - 1)
 
@@ -786,7 +786,7 @@ Public Class frmECSalesList
                     ' indicator stay editable.
                     MakeColumnsEditable(False)
                     If Not (IsNothing(dtEC) OrElse dtEC.Rows.Count <= 0) Then
-                        For i As Integer = 0 To (dtEC.Rows.Count - 1)
+                        For i As Integer = (dtEC.Rows.Count - 1) To 0 Step -1
                             If Not IsNothing(dtEC.Rows(i).Item("CustomerDesc")) Then
                                 If dtEC.Rows(i).Item("CustomerDesc").ToString = "" Then
                                     dtEC.Rows.RemoveAt(i)
@@ -823,7 +823,7 @@ Public Class frmECSalesList
     Private Sub gvECSalesList_CustomDrawCell(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs) Handles gvECSalesList.CustomDrawCell
         Try
             If e.Column.Equals(gcVatRegNo) Then
-                If e.CellValue <> Nothing Then
+                If Convert.ToString(e.CellValue) <> "" Then
                     ' Rows marked bIsValidEntry = 1 by CheckValidation show their VAT number in
                     ' white on red.
                     If Not (IsNothing(gvECSalesList.GetRowCellValue(e.RowHandle, "bIsValidEntry")) OrElse IsDBNull(gvECSalesList.GetRowCellValue(e.RowHandle, "bIsValidEntry"))) Then

@@ -7,7 +7,8 @@
 --   by GL account (debit - credit): 2200 VAT Output -1000.00, 2201 VAT Input 322.00, 4000 Sales UK -5000.00,
 --     4100 Sales EC -8751.49, 5000 Purchases UK 1610.00, 5100 Purchases EC 2000.00, 2100 Creditors -3632.00, 2300 0.
 --   by tax code (ExclAmount / TaxAmount): S -5000 / -1000, I 1610 / 322, E -8751.49 / 0, A 2000 / 0, Z no row (0).
---   EC sales (31 March, the end date, is in): C002 DE 5000, C002 DE -500, C003 FR 3250, C003 FR 1000.
+--   EC sales (31 March, the end date, is in): C002 DE 5000, C002 DE -500, C003 FR 3250, C003 FR 1000
+--     (C003 has no tax number).
 CREATE TABLE Entities (Name TEXT);
 CREATE TABLE Accounts (AccountLink INTEGER PRIMARY KEY, Master_Sub_Account TEXT, Account TEXT, Account_Type TEXT);
 CREATE TABLE TaxRate (idTaxRate INTEGER PRIMARY KEY, Code TEXT, Description TEXT, TaxRate REAL);
@@ -40,7 +41,7 @@ INSERT INTO TaxRate VALUES (1,'S','Standard rate 20% sales',20), (2,'I','Standar
   (3,'E','EC supplies of goods',0), (4,'A','EC acquisitions of goods',0), (5,'Z','Zero rated',0);
 INSERT INTO EUCountry VALUES (1,'DE','Germany'), (2,'FR','France'), (3,'GB','United Kingdom');
 INSERT INTO Client VALUES (1,'C001','Brown Traders Ltd','',0), (2,'C002','Muller GmbH','123456789',1),
-  (3,'C003','Dupont SARL','12345678901',2), (4,'C004','Belfast Parts Ltd','987654321',3);
+  (3,'C003','Dupont SARL',NULL,2), (4,'C004','Belfast Parts Ltd','987654321',3);
 INSERT INTO Vendor VALUES (1,'V001','Office Supplies Ltd'), (2,'V002','Rotterdam Import BV');
 
 INSERT INTO _bvARTransactionsFull (TxDate,Id,TrCode,Description,Reference,AccountLink,TaxTypeID,Debit,Credit,Tax_Amount) VALUES

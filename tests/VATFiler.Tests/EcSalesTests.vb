@@ -23,7 +23,7 @@ Public Class EcSalesTests
     Implements IClassFixture(Of ViesStandIn)
 
     ''' <summary>Types the text into the cell of the EC Sales grid as a user does (a drop-down cell picks the item).</summary>
-    Private Shared Sub Enter(frm As frmECSalesList, row As Integer, col As DevExpress.XtraGrid.Columns.GridColumn, text As String)
+    Public Shared Sub Enter(frm As frmECSalesList, row As Integer, col As DevExpress.XtraGrid.Columns.GridColumn, text As String)
         Application.DoEvents()
         Dim d = frm.grdECSales.Controls.OfType(Of DataGridView).First()
         d.CurrentCell = d.Rows(row).Cells.Cast(Of DataGridViewCell).First(Function(c) c.OwningColumn.Tag Is col)
@@ -126,13 +126,26 @@ Public Class EcSalesTests
                                                   EnterLine(frm, 1, "Acme", "Germany", "811907980", "200")
                                                   copied = frm.gvECSalesList.GetRowCellValue(0, "VatReg")
                                                   Save(frm)
+                                                  ' An unknown VAT number does not pass the lines by the indicator check.
+                                                  Enter(frm, 0, frm.gcVatRegNo, "123")
+                                                  Save(frm)
                                               End Sub, "btnExit")
             manage.btnAddEC.PerformClick()
-            Assert.Equal({"Please select Country for the Customer 'Acme'", "Please enter TotalSupply value greater than zero for the Customer 'Acme'",
-                          "You have selected same indicator values with same country for following customers." & vbCrLf & "You can select indicator value for same customer with same country only once." & vbCrLf & "Acme" & vbCrLf},
+            Dim duplicate As String = "You have selected same indicator values with same country for following customers." & vbCrLf & "You can select indicator value for same customer with same country only once." & vbCrLf & "Acme" & vbCrLf
+            Assert.Equal({"Please select Country for the Customer 'Acme'", "Please enter TotalSupply value greater than zero for the Customer 'Acme'", duplicate,
+                          "VAT numbers are invalid for following Customers." & vbCrLf & "Acme : 123", duplicate},
                          closer.Messages.Skip(2))
             Assert.Equal("811907980", copied)
             Assert.Equal(0L, TestData.Query("select count(*) from TrnECSales").Rows(0)(0))
+            ' Escape drops the blank line of a new list, and then on the empty grid does nothing.
+            closer.OnShown(Of frmECSalesList)(Sub(frm)
+                                                  frm.rdbEnterManually.Checked = True
+                                                  For Each press In {1, 2}
+                                                      CallPrivate(frm.grdECSales.Controls.OfType(Of DataGridView).First(), "OnKeyDown", New KeyEventArgs(Keys.Escape))
+                                                  Next
+                                                  Assert.Equal(0, frm.gvECSalesList.RowCount)
+                                              End Sub, "btnExit")
+            manage.btnAddEC.PerformClick()
         End Using
     End Sub
 End Class

@@ -136,8 +136,15 @@ Public Class EvolutionTests
             frm.Show()
             frm.rdbImport.Checked = True
             ' One line a transaction, pence dropped; GB and the receipt are left out, 31 March (the end date) is in.
-            Assert.Equal({"C002 DE 123456789 5000", "C003 FR 12345678901 3250", "C002 DE 123456789 -500", "C003 FR 12345678901 1000"},
+            Assert.Equal({"C002 DE 123456789 5000", "C003 FR  3250", "C002 DE 123456789 -500", "C003 FR  1000"},
                          CType(frm.grdECSales.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r("CustomerCode"), r("CountryCode"), r("VatReg"), r("TotalSale"))))
+            ' The VAT number cells are drawn, C003's with no number among them, with no message (hidden, so
+            ' that a message box does not bring more drawing).
+            frm.Hide()
+            Dim grid = frm.grdECSales.Controls.OfType(Of DataGridView).First()
+            Dim column = grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Tag Is frm.gcVatRegNo).Index
+            Dim drawn = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(column).FormattedValue).ToList()
+            Assert.Equal("Linking successfully done.", closer.Last)
         End Using
     End Sub
 

@@ -131,11 +131,17 @@ Public Class PartnerTests
             closer.OnShown(Of frmECSalesList)(Sub(frm)
                                                   frm.rdbImport.Checked = True
                                                   lines = Enumerable.Range(0, frm.gvECSalesList.RowCount).Select(Function(i) String.Join("|", {"CustomerDesc", "CustomerCode", "CountryCode", "VatReg", "TotalSale", "iIndicator", "bIsValidEntry"}.Select(Function(c) frm.gvECSalesList.GetRowCellValue(i, c)))).OrderBy(Function(l) l).ToArray()
+                                                  ' Back from manual entry, where a customer was cleared, the import drops both blank lines.
+                                                  frm.rdbEnterManually.Checked = True
+                                                  EcSalesTests.Enter(frm, 0, frm.gcCust, "")
+                                                  frm.rdbImport.Checked = True
+                                                  Assert.Equal(3, frm.gvECSalesList.RowCount)
                                                   frm.Close()
                                               End Sub)
             list.barbtnAddECSales.PerformClick()
             Assert.Equal({"Ateliers du Lac SARL|FR001|FR|40303265045|2500|0|0", "Bridgewater Supplies Limited|IE001|IE|6388047V|900|0|0",
                           "Nordwind Maschinenbau GmbH|DE001|DE|811907980|4000|0|0", "Van Dalen Textiel B.V.|NL001|NL|004495445B01|1500|0|0"}, lines)
+            Assert.Equal({"Record saved successfully."}, closer.Messages)
         End Using
     End Sub
 End Class
