@@ -554,7 +554,9 @@ Public Class clsPartner
                             ' which the query text needs.
                             CellArray.Add(CStr(i / 2) + "," + CStr(j))
                         Else
-                            CellArray.Add(CStr(i Mod 2 + 1) + "," + CStr(j))
+                            ' An odd row shares the transaction type of the even row after it, so
+                            ' row 5 also gives Etype 3.
+                            CellArray.Add(CStr((i + 1) / 2) + "," + CStr(j))
                         End If
                     End If
                 Next
