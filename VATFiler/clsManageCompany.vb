@@ -529,15 +529,16 @@ Public Class clsManageCompany
     End Function
 
     ''' <summary>
-    ''' bIsPartnerCompany keeps its stored value, so FK_SageCompany must come from the same table as
-    ''' the current link.
+    ''' bIsPartnerCompany is stored with FK_SageCompany, as in LinkCompany: 1 for a MstPartnerCompany
+    ''' ID, 0 for a MstEvolutionCompany ID.
     ''' </summary>
-    Public Function UpdateLink(ByVal LinkId As Integer, ByVal FK_CompanyID As Integer, ByVal FK_SageCompany As Integer) As Boolean
+    Public Function UpdateLink(ByVal LinkId As Integer, ByVal FK_CompanyID As Integer, ByVal FK_SageCompany As Integer, ByVal bIsPartnerCompany As Int16) As Boolean
         Dim objComand As DbCommand
         Try
             objComand = DataAccessLayer.GetCommand(common._sqliteProviderName)
             objComand.CommandText = "Update TrnCompanyLinking Set " & _
                                     "FK_CompanyID = " & FK_CompanyID.ToString & ", FK_SageCompany = " & FK_SageCompany.ToString & _
+                                    ", bIsPartnerCompany = " & bIsPartnerCompany.ToString & _
                                     " WHERE PK_CompanyLinkingID = " & LinkId.ToString & ""
 
             objComand.CommandTimeout = 0

@@ -50,8 +50,10 @@ Public Class frmLinkCompanyMaster
             lookupVAT.EditValue = Nothing
         Else
             ' In edit mode, LinkRecord must be set before the form loads and must hold
-            ' FK_SageCompany, FK_CompanyID and PK_CompanyLinkingID.
-            lookupPartner.EditValue = CLng(LinkRecord("FK_SageCompany"))
+            ' FK_SageCompany, FK_CompanyID, PK_CompanyLinkingID and bIsPartnerCompany ("Yes" or
+            ' "NO"), which picks the option and so the lookup that shows the Sage company.
+            rbEvolution.Checked = (LinkRecord("bIsPartnerCompany").ToString = "NO")
+            If rbPartner.Checked Then lookupPartner.EditValue = CLng(LinkRecord("FK_SageCompany")) Else lookupEvolution.EditValue = CLng(LinkRecord("FK_SageCompany"))
             lookupVAT.EditValue = CLng(LinkRecord("FK_CompanyID"))
         End If
     End Sub
@@ -128,9 +130,10 @@ Public Class frmLinkCompanyMaster
 
             ' Both checks must return True for the link to be saved; if either returns False the
             ' user sees "Linking already present". When an existing link keeps its VAT company,
-            ' the VAT check is skipped. VB's And does not short-circuit, so the Sage query always runs.
+            ' or its Sage company of the same kind, that check is skipped.
             Dim keepsVATCompany As Boolean = Not IsNewLinking AndAlso VATCompanyID = CLng(LinkRecord("FK_CompanyID"))
-            If (keepsVATCompany OrElse objManageCompany.CheckLinkingExistsForVATCompany(VATCompanyID, linkType)) And objManageCompany.CheckLinkingExistsForSageCompany(linkCompanyID, linkType) Then
+            Dim keepsSageCompany As Boolean = Not IsNewLinking AndAlso linkCompanyID = CLng(LinkRecord("FK_SageCompany")) AndAlso (linkType = 1) = (LinkRecord("bIsPartnerCompany").ToString = "Yes")
+            If (keepsVATCompany OrElse objManageCompany.CheckLinkingExistsForVATCompany(VATCompanyID, linkType)) And (keepsSageCompany OrElse objManageCompany.CheckLinkingExistsForSageCompany(linkCompanyID, linkType)) Then
                 If IsNewLinking Then
                     ' The form closes only after a True result. On False it stays open with no
                     ' message.
@@ -139,9 +142,9 @@ Public Class frmLinkCompanyMaster
                         Me.Close()
                     End If
                 Else
-                    ' Updating reuses PK_CompanyLinkingID from LinkRecord and passes no linkType,
-                    ' so the existing row keeps its own link type.
-                    If objManageCompany.UpdateLink(CInt(LinkRecord("PK_CompanyLinkingID")), VATCompanyID, linkCompanyID) Then
+                    ' Updating reuses PK_CompanyLinkingID from LinkRecord and stores the link type
+                    ' chosen, which may differ from the row's old one.
+                    If objManageCompany.UpdateLink(CInt(LinkRecord("PK_CompanyLinkingID")), VATCompanyID, linkCompanyID, linkType) Then
                         XtraMessageBox.Show("Linking successfully updated.", Common._applicationName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Me.Close()
                     End If

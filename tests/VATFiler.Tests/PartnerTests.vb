@@ -79,7 +79,31 @@ Public Class PartnerTests
 
             OpenScreen(Of frmManagePartnerCompany)("Pastel Partner Company").btnDeleteCompany.PerformClick()
             Assert.Equal("Cannot delete record since it is in use.", closer.Last)
-            OpenScreen(Of frmManageLinkCompany)("Link Company").barnbtnDeleteLink.PerformClick()
+
+            ' Edited, the link takes another VAT company with the same Partner company, then an
+            ' Evolution company, which it shows when opened again.
+            Dim other As Integer = NewCompany("Bolt Ltd", True)
+            Call New clsManageEvolutionCompany().InsertEvolutionComapny("Evolution Ltd", "server", "", "db")
+            Dim evolution As Integer = NewestID("MstEvolutionCompany", "PK_EvolutionCompanyID")
+            Dim links = OpenScreen(Of frmManageLinkCompany)("Link Company")
+            closer.OnShown(Of frmLinkCompanyMaster)(Sub(edit)
+                                                        edit.lookupVAT.EditValue = CLng(other)
+                                                        edit.btnLinkCompany.PerformClick()
+                                                    End Sub, "btnExit")
+            links.barbtnEditLink.PerformClick()
+            closer.OnShown(Of frmLinkCompanyMaster)(Sub(edit)
+                                                        edit.rbEvolution.Checked = True
+                                                        edit.lookupEvolution.EditValue = CLng(evolution)
+                                                        edit.btnLinkCompany.PerformClick()
+                                                    End Sub, "btnExit")
+            links.barbtnEditLink.PerformClick()
+            Dim shown As Object() = Nothing
+            closer.OnShown(Of frmLinkCompanyMaster)(Sub(edit) shown = {edit.rbEvolution.Checked, edit.lookupEvolution.EditValue, edit.lookupPartner.EditValue}, "btnExit")
+            links.barbtnEditLink.PerformClick()
+            Assert.Equal({"Linking successfully updated.", "Linking successfully updated."}, closer.Messages.Skip(closer.Messages.Count - 2))
+            Assert.Equal({True, CLng(evolution), Nothing}, shown)
+            Assert.Equal(other & "|" & evolution & "|0", Rows("select FK_CompanyID || '|' || FK_SageCompany || '|' || bIsPartnerCompany from TrnCompanyLinking").Single()(0))
+            links.barnbtnDeleteLink.PerformClick()
             Assert.Equal("Record deleted successfully.", closer.Last)
             OpenScreen(Of frmManagePartnerCompany)("Pastel Partner Company").btnDeleteCompany.PerformClick()
             Assert.Equal("Record deleted successfully.", closer.Last)
