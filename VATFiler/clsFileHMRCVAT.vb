@@ -218,7 +218,7 @@ Public Class clsFileHMRCVAT
     ''' reply is an acknowledgement. Row 0 of DtableVAt supplies the return's amounts for the
     ''' history record. strSubmitedXMLFile is the path of the submitted request, which is stored as
     ''' a blob. Returns "id:status" after a poll, the bare ID when no poll was made, or Nothing on a
-    ''' swallowed file-lock error.
+    ''' file-lock error, which is shown.
     ''' </summary>
     Public Function ReadCoRelationID(ByVal filename As String, ByVal intPK_VatReturnID As Integer, ByVal DtableVAt As DataTable, ByVal intCompanyID As Integer, ByVal strFIlenamePrefix As String, ByVal intReSubmit As String, strSubmitedXMLFile As String) As String
         Dim dblVATDueOutput As Double
@@ -392,10 +392,10 @@ Public Class clsFileHMRCVAT
 
             Return strCorrelationID
         Catch ex2 As Exception
-            ' A file-lock error is swallowed. The function then ends without a Return and yields
-            ' Nothing.
+            ' A file-lock error is shown, not thrown. The function then ends without a Return and
+            ' yields Nothing.
             If ex2.Message.Contains("used by another process") Then
-
+                Common.ShowMessage(ex2.Message, "Error")
             Else
                 Throw ex2
             End If
@@ -410,7 +410,7 @@ Public Class clsFileHMRCVAT
     ''' Polls the gateway for a stored correlation ID. A "response" or "error" qualifier updates the
     ''' matching TrnVATSubmitted row; an acknowledgement leaves the row unchanged. The function is
     ''' declared without a return type, so it returns Object: "id:response", "id:error", the bare ID
-    ''' otherwise, or Nothing when the connection string is empty or a file-lock error is swallowed.
+    ''' otherwise, or Nothing when the connection string is empty or after a file-lock error is shown.
     ''' </summary>
     Public Function CheckStatusNew(ByVal strCorrelation As String, ByVal intPK_VatReturnID As Integer, ByVal strFileNamePrefix As String)
         Dim objPollHmrcResponse As clsHMRC = New clsHMRC()
@@ -573,7 +573,7 @@ Public Class clsFileHMRCVAT
             Return strCorrelation
         Catch ex2 As Exception
             If ex2.Message.Contains("used by another process") Then
-
+                Common.ShowMessage(ex2.Message, "Error")
             Else
                 Throw ex2
             End If

@@ -602,10 +602,10 @@ Public Class clsManageECSalesList : Implements IDisposable
             Return strCorrelationID
 
         Catch ex As Exception
-            ' A file held open elsewhere is recognised by its message text and ignored. The
-            ' function then ends without reaching a Return and yields Nothing.
+            ' A file held open elsewhere is recognised by its message text and shown, not thrown.
+            ' The function then ends without reaching a Return and yields Nothing.
             If ex.Message.Contains("used by another process") Then
-
+                Common.ShowMessage(ex.Message, "Error")
             Else
                 Throw ex
             End If
@@ -1264,7 +1264,7 @@ Public Class clsManageECSalesList : Implements IDisposable
 
         Catch ex As Exception
             If ex.Message.Contains("used by another process") Then
-
+                Common.ShowMessage(ex.Message, "Error")
             Else
                 Throw ex
             End If
