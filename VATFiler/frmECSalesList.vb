@@ -738,9 +738,9 @@ Public Class frmECSalesList
 
                 If bPartnerCompany Then
                     If dtLinkedCompany.Rows.Count > 0 Then
-                        ' For a partner company, existing rows are kept and the report is fetched
-                        ' only when the table is empty.
-                        If Not IsNothing(dtEC) AndAlso dtEC.Rows.Count > 0 Then
+                        ' For a partner company, existing rows with a customer are kept and the
+                        ' report is fetched only when there are none.
+                        If Not IsNothing(dtEC) AndAlso dtEC.Rows.Count > 0 AndAlso dtEC.Select("CustomerDesc <> ''").Length > 0 Then
 
                         Else
                             dtEC = objPartner.GetECSalesReport(dtLinkedCompany.Rows(0).Item("cConnectionString"), dStartStr, dEndStr)

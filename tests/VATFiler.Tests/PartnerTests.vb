@@ -153,6 +153,8 @@ Public Class PartnerTests
             list.btnShowAll.PerformClick()
             Dim lines As String() = Nothing
             closer.OnShown(Of frmECSalesList)(Sub(frm)
+                                                  ' Manual entry's blank line, chosen first, does not stop the import.
+                                                  frm.rdbEnterManually.Checked = True
                                                   frm.rdbImport.Checked = True
                                                   lines = Enumerable.Range(0, frm.gvECSalesList.RowCount).Select(Function(i) String.Join("|", {"CustomerDesc", "CustomerCode", "CountryCode", "VatReg", "TotalSale", "iIndicator", "bIsValidEntry"}.Select(Function(c) frm.gvECSalesList.GetRowCellValue(i, c)))).OrderBy(Function(l) l).ToArray()
                                                   ' Back from manual entry, where a customer was cleared, the import drops both blank lines.
