@@ -265,10 +265,8 @@ Public Class frmECSalesList
                 XtraMessageBox.Show("VAT numbers are invalid for following Customers." & vbCrLf & strNotValidVatIndicator, _applicationName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 ' Invalid numbers only produce a warning. The indicator check still decides, so the
                 ' save can go ahead with those rows marked bIsValidEntry = 1.
-                Return ValidateIndicator()
-            Else
-                Return ValidateIndicator()
             End If
+            Return ValidateIndicator()
 
 
         Catch ex As Exception
